@@ -1,0 +1,52 @@
+Partial Class frmJahresplan
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmdNeuAufsichtsbereich As System.Windows.Forms.Button
+    Friend WithEvents TabPagePunktenschlüssel As System.Windows.Forms.TabPage
+    Friend WithEvents flgrPunktenschluessel As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents cmdLoeschenPunktenschluessel As System.Windows.Forms.Button
+    Friend WithEvents cmdAendernPunktenschluessel As System.Windows.Forms.Button
+    Friend WithEvents cmdNeuPunktenschluessel As System.Windows.Forms.Button
+    Friend WithEvents cmdUebernehmenAllgemein As System.Windows.Forms.Button
+    Friend WithEvents cboBundeslandGEin As System.Windows.Forms.ComboBox
+    Friend WithEvents cmdUebernehmenFach As System.Windows.Forms.Button
+    Friend WithEvents cmdAbbrechenFach As System.Windows.Forms.Button
+    Friend WithEvents cmdOKFach As System.Windows.Forms.Button
+    Friend WithEvents cmdUebernehmenKlasse As System.Windows.Forms.Button
+    Friend WithEvents cmdAbbrechenKlasse As System.Windows.Forms.Button
+    Friend WithEvents cmdOKKlasse As System.Windows.Forms.Button
+    Friend WithEvents cmdUebernehmenRaum As System.Windows.Forms.Button
+    Friend WithEvents cmdAbbrechenRaum As System.Windows.Forms.Button
+    Friend WithEvents cmdOKRaum As System.Windows.Forms.Button
+    Friend WithEvents cmdUebernehmenAufsichtsbereich As System.Windows.Forms.Button
+    Friend WithEvents cmdOKAufsichtsbereich As System.Windows.Forms.Button
+    Friend WithEvents cmdUebernehmenPunktenschluessel As System.Windows.Forms.Button
+    Friend WithEvents cmdAbbrechenPunktenschluessel As System.Windows.Forms.Button
+    Friend WithEvents cmdOKPunktenschluessel As System.Windows.Forms.Button
+    Friend WithEvents cmdAbbrechenAufsichtsbereich As System.Windows.Forms.Button
+    Friend WithEvents TabPageBenuzer As System.Windows.Forms.TabPage
+    Friend WithEvents lblBenutzer As System.Windows.Forms.Label
+    Friend WithEvents txtBenutzer As System.Windows.Forms.TextBox
+    Friend WithEvents lblPasswort As System.Windows.Forms.Label
+    Friend WithEvents txtPasswort As System.Windows.Forms.TextBox
+    Friend WithEvents lblPasswortNeu As System.Windows.Forms.Label
+    Friend WithEvents txtPasswortNeu As System.Windows.Forms.TextBox
+    Friend WithEvents lblPasswortBis As System.Windows.Forms.Label
+    Friend WithEvents txtPasswortBis As System.Windows.Forms.TextBox
+    Friend WithEvents cmdUebernehmenBenutzer As System.Windows.Forms.Button
+    Friend WithEvents cmdAbbrechenBenutzer As System.Windows.Forms.Button
+    Friend WithEvents cmdOKBenutzer As System.Windows.Forms.Button
+    Friend WithEvents cmdNeuBenutzer As System.Windows.Forms.Button
+    Friend WithEvents flgrBenutzer As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents cmdAendernBenutzer As System.Windows.Forms.Button
+    Friend WithEvents cmdLoeschenBenutzer As System.Windows.Forms.Button
+    Friend WithEvents cmdAbbrechenAllgemein As System.Windows.Forms.Button
+    Friend WithEvents cmdOKAllgemein As System.Windows.Forms.Button
+    Friend WithEvents cmdVorhabenUebernahme As System.Windows.Forms.Button
+    Friend WithEvents MenuItemSchulwocheAnsicht As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItemNotenAnsicht As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItemSchuelerAnsicht As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItemGrundeinstellungenAnsicht As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItemGrundeinstellungen As System.Windows.Forms.MenuItem
+    Friend WithEvents TabPageGrundeinstellungen As System.Windows.Forms.TabPage
+End Class

@@ -1,0 +1,53 @@
+Partial Public Class frmJahresplan
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuItemAnsicht As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItemTrennzeichenDrucken As System.Windows.Forms.MenuItem
+    Friend WithEvents ToolBarRight As System.Windows.Forms.ToolBar
+    Friend WithEvents ToolBarTop As System.Windows.Forms.ToolBar
+    Friend WithEvents cb1AufsichtFarbe As System.Windows.Forms.ComboBox
+    Friend WithEvents cb1AufsichtRaum As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo2Notentabelle As System.Windows.Forms.ComboBox
+    Friend WithEvents MenuItemTrenzeichenInfo As System.Windows.Forms.MenuItem
+    Friend WithEvents ImageListeIcons As System.Windows.Forms.ImageList
+    Friend WithEvents MenuItemTrenzeichenPlan As System.Windows.Forms.MenuItem
+    Friend WithEvents StatusBarBottom As System.Windows.Forms.StatusBar
+    Friend WithEvents StatusBarPanelLeft As System.Windows.Forms.StatusBarPanel
+    Friend WithEvents StatusBarPanelRight As System.Windows.Forms.StatusBarPanel
+    Friend WithEvents flgrNotiz As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents ToolBarButtonSeitenasicht As System.Windows.Forms.ToolBarButton
+    Friend WithEvents cmnuStundeItemTrennZeichenEinzel As System.Windows.Forms.MenuItem
+    Friend WithEvents cmnuStundeItemStundeLoeschen As System.Windows.Forms.MenuItem
+    Friend WithEvents cmnuStundeItemStundeLoeschenEinzel As System.Windows.Forms.MenuItem
+    Friend WithEvents cmnuStundeItemStundeAendernEinzel As System.Windows.Forms.MenuItem
+    Friend WithEvents cmnuStundeItemStundeAendern As System.Windows.Forms.MenuItem
+    Friend WithEvents cmnuStundeItemStundeEinfügenEinzel As System.Windows.Forms.MenuItem
+    Friend WithEvents cmnuStundeItemStundeEinfügen As System.Windows.Forms.MenuItem
+    Friend WithEvents ToolBarButtonSeparatorN1 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents lblNotenNr As System.Windows.Forms.Label
+    Friend WithEvents lblSchuelerNr As System.Windows.Forms.Label
+    Friend WithEvents fraNotiz As System.Windows.Forms.GroupBox
+    Friend WithEvents ToolBarTopKalender As System.Windows.Forms.ToolBar
+    Friend WithEvents ToolBarButtonKalender As System.Windows.Forms.ToolBarButton
+    Friend WithEvents cboBundesland As System.Windows.Forms.ComboBox
+    Friend WithEvents StatusBarPanelBundeskalender As System.Windows.Forms.StatusBarPanel
+    Friend WithEvents cmnuSchuelerItemLoeschen As System.Windows.Forms.MenuItem
+    Friend WithEvents cmnuNoten As System.Windows.Forms.ContextMenu
+    Friend WithEvents cmnuNotenMenuItemBeurteilung As System.Windows.Forms.MenuItem
+    Friend WithEvents cmnuNotenMenuItemAendern As System.Windows.Forms.MenuItem
+    Friend WithEvents cmnuNotenMenuItemLoeschen As System.Windows.Forms.MenuItem
+    Friend WithEvents cmnuNotenMenuItemTrennzeichenKorekturhilfe As System.Windows.Forms.MenuItem
+    Friend WithEvents cmnuNotenMenuItemKorrekturNotenAendern As System.Windows.Forms.MenuItem
+    Friend WithEvents flgrAnwesenheitsliste As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents lblAnwesenheitNr As System.Windows.Forms.Label
+    Friend WithEvents PrintDocument1ZumLoeschen As System.Drawing.Printing.PrintDocument
+    Friend WithEvents MenuItemJahresplan As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItemSchulwoche As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItemNoten As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItemSchueler As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItemDrucklisten As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItemFerienliste As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItemStundenliste As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItemAnwesenheitsliste As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItemNotenliste As System.Windows.Forms.MenuItem
+End Class
