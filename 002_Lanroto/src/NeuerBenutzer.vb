@@ -46,7 +46,7 @@ Public Class NeuerBenutzer
     ''' Succeeds only if exactly one settings row has the user "neuerbenutzer". Zero or several
     ''' matches return False and leave Benutzernamen unchanged.
     ''' </summary>
-    Public Shared Function g() As Boolean
+    Public Shared Function LeerDatei() As Boolean
         Lanroto.NeuerBenutzer.Urheberrecht = "ACHTUNG: Dieses Programm ist durch deutsche Urheberrechtsgesetze und Bestimmungen internationaler Vertr" & _
             "äge geschützt. Unbefugte Vervielfältigung oder unbefugter Vertrieb dieses Progra" & _
             "mms oder eines Teils davon sind strafbar. Dies wird sowohl straf- als auch zivilr" & _

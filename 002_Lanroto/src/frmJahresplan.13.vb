@@ -53,7 +53,7 @@ Partial Public Class frmJahresplan
 		Me.Cursor = Cursors.WaitCursor
 		' The list name and tab are stored on shared members ahead of the call rather than passed
 		' to it.
-		Drucken.DruckListeName = Name.Notenliste
+		Drucken.DruckListeName = Lanroto.Name.Notenliste
 		Drucken.C1PrintPreviewLanrotoTabListe.TabPageAktuell = Me.TabPageNoten
 		Drucken.C1PrintPreviewLanrotoTabListe.MenuItemAusgabelisten(flgrJahresplan, flgrStundenplan, flgrNotenliste, flgrSchuelerliste, flgrSchultag, flgrAnwesenheitsliste, Me.TabControlModule, Me.TabPageJahresplan, Me.TabPageSchulwoche, Me.TabPageNoten, Me.TabPageSchueler, Me.StatusBarPanelLeft, flgrAnwesenheitsVollliste)
 		Me.Cursor = Cursors.Default
@@ -61,7 +61,7 @@ Partial Public Class frmJahresplan
 
 	Private Sub MenuItemSchuelerliste_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemSchuelerliste.Click
 		Me.Cursor = Cursors.WaitCursor
-		Drucken.DruckListeName = Name.Schuelerliste
+		Drucken.DruckListeName = Lanroto.Name.Schuelerliste
 		Drucken.C1PrintPreviewLanrotoTabListe.TabPageAktuell = Me.TabPageSchueler
 		Drucken.C1PrintPreviewLanrotoTabListe.MenuItemAusgabelisten(flgrJahresplan, flgrStundenplan, flgrNotenliste, flgrSchuelerliste, flgrSchultag, flgrAnwesenheitsliste, Me.TabControlModule, Me.TabPageJahresplan, Me.TabPageSchulwoche, Me.TabPageNoten, Me.TabPageSchueler, Me.StatusBarPanelLeft, flgrAnwesenheitsVollliste)
 		Me.Cursor = Cursors.Default
@@ -69,7 +69,7 @@ Partial Public Class frmJahresplan
 
 	Private Sub MenuItemAnwesenheitsliste_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemAnwesenheitsliste.Click
 		Me.Cursor = Cursors.WaitCursor
-		Drucken.DruckListeName = Name.Anwesenheitsliste
+		Drucken.DruckListeName = Lanroto.Name.Anwesenheitsliste
 		Drucken.C1PrintPreviewLanrotoTabListe.TabPageAktuell = Me.TabPageSchulwoche
 		' Subject and class are taken from whichever grid is showing, the week timetable or the
 		' single school day.
@@ -86,7 +86,7 @@ Partial Public Class frmJahresplan
 
 	Private Sub MenuItemStundenliste_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemStundenliste.Click
 		Dim frmDrucker As frmDruckListe
-		Drucken.DruckListeName = Name.Stundenliste
+		Drucken.DruckListeName = Lanroto.Name.Stundenliste
 		Drucken.C1PrintPreviewLanrotoTabListe.TabPageAktuell = Me.TabPageJahresplan
 		Drucken.FlexGridVisible(flgrJahresplan, flgrStundenplan, flgrNotenliste, flgrSchuelerliste, flgrSchultag, flgrAnwesenheitsliste, flgrAnwesenheitsVollliste)
 		If flgrStundenplan.Visible Then

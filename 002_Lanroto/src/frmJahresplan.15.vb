@@ -207,7 +207,7 @@ Partial Public Class frmJahresplan
         Else
             ' An invalid date restores the text from grid row 2, which always holds the last
             ' accepted value.
-            If DatumFormat(Me.txtErstesHalbJahrEnde.Text) = False Then
+            If LanrotoTools.DatumFormat(Me.txtErstesHalbJahrEnde.Text) = False Then
                 Message.Grundeinstellungen.DatumFormat()
                 Me.txtErstesHalbJahrEnde.Text = flgrAllgemein.Item(2, flgrAllgemein.Col)
             ElseIf Schuljahr.HalbjahrIntrvall(CDate(Me.txtErstesHalbJahrEnde.Text)) = False Then

@@ -219,8 +219,8 @@ Partial Public Class frmJahresplan
         ' goes back to it.
         txtBenutzer.Enabled = False
         ' An unchanged name skips the check.
-        If txtBenutzer.Text <> LehrerKalender.Passwort.Benutzernamen Then                 ' falls vorhandner Usenamen unterschiedlich ist 
-            If LehrerKalender.Passwort.BenutzernamenNeu(txtBenutzer.Text) Then
+        If txtBenutzer.Text <> Lanroto.Passwort.Benutzernamen Then                 ' falls vorhandner Usenamen unterschiedlich ist 
+            If Lanroto.Passwort.BenutzernamenNeu(txtBenutzer.Text) Then
                 cmdUebernehmenBenutzer.Enabled = True
             Else
                 txtBenutzer.Enabled = True
@@ -242,7 +242,7 @@ Partial Public Class frmJahresplan
         ' Clearing or masking the text below raises TextChanged, which enables txtPasswortNeu
         ' again. On failure it is disabled after the clear, so the order matters.
         txtPasswort.Enabled = False
-        If LehrerKalender.Passwort.Proba(txtPasswort.Text) = False Then
+        If Lanroto.Passwort.Proba(txtPasswort.Text) = False Then
             txtPasswort.Text = Nothing
             txtPasswort.Enabled = True
             txtPasswortNeu.Enabled = False
@@ -259,7 +259,7 @@ Partial Public Class frmJahresplan
         txtPasswortBis.Enabled = True
         ' A changed user name keeps Apply off while a new password is typed. The confirmation box
         ' has to change to turn it on again.
-        If txtBenutzer.Text <> LehrerKalender.Passwort.Benutzernamen Then                           ' Usernamen ist geändert
+        If txtBenutzer.Text <> Lanroto.Passwort.Benutzernamen Then                           ' Usernamen ist geändert
             cmdUebernehmenBenutzer.Enabled = False
         End If
     End Sub
@@ -278,7 +278,7 @@ Partial Public Class frmJahresplan
             If txtPasswortNeu.Text = Nothing Then Exit Sub
             ' The password must be stored before the mask overwrites the text. Otherwise the mask
             ' would be stored.
-            LehrerKalender.Passwort.BenutzerkennwortNeu = txtPasswortNeu.Text
+            Lanroto.Passwort.BenutzerkennwortNeu = txtPasswortNeu.Text
             ' Setting the mask raises TextChanged, which enables the confirmation box.
             If txtPasswortNeu.Text <> Nothing Then txtPasswortNeu.Text = "Geheim Passpoword"
             txtPasswortNeu.Enabled = False
