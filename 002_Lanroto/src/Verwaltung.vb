@@ -795,7 +795,7 @@ Public Class Verwaltung
                         Case 2
                             'Vollversion
                             If holdKundennummerIntern <> Nothing Then
-                                arRow(0).Item("KundenNummerIntern") = holdKundennummerIntern
+                                arRow(0).Item("KundenNummer") = holdKundennummerIntern
                             End If
                             If txtPHN <> Nothing Then
                                 arRow(0).Item("PHN") = txtPHN
@@ -806,7 +806,7 @@ Public Class Verwaltung
                         Case 4
                             'light Version
                             If holdKundennummerIntern <> Nothing Then
-                                arRow(0).Item("KundenNummerIntern") = holdKundennummerIntern
+                                arRow(0).Item("KundenNummer") = holdKundennummerIntern
                             End If
                             If txtPHN <> Nothing Then
                                 arRow(0).Item("PHN") = txtPHN
@@ -823,7 +823,7 @@ Public Class Verwaltung
             Else
                 'Vollversion
                 If holdKundennummerIntern <> Nothing Then
-                    arRow(0).Item("KundenNummerIntern") = holdKundennummerIntern
+                    arRow(0).Item("KundenNummer") = holdKundennummerIntern
                 End If
                 If txtPHN <> Nothing Then
                     arRow(0).Item("PHN") = txtPHN

@@ -162,7 +162,7 @@ Namespace Global.C1.Win.C1FlexGrid
                 Return _row
             End Get
             Set(ByVal value As Integer)
-                MoveTo(value, _col, value, _col, False)
+                MoveTo(value, _col, value, _col)
             End Set
         End Property
         Public Property Col() As Integer
@@ -170,7 +170,7 @@ Namespace Global.C1.Win.C1FlexGrid
                 Return _col
             End Get
             Set(ByVal value As Integer)
-                MoveTo(_row, value, _row, value, False)
+                MoveTo(_row, value, _row, value)
             End Set
         End Property
         Public ReadOnly Property Selection() As CellRange
@@ -350,10 +350,10 @@ Namespace Global.C1.Win.C1FlexGrid
 
 #Region "Cursor and selection"
         Public Overloads Sub [Select](ByVal row As Integer, ByVal col As Integer)
-            MoveTo(row, col, row, col, True)
+            MoveTo(row, col, row, col)
         End Sub
         Public Overloads Sub [Select](ByVal row As Integer, ByVal col As Integer, ByVal rowSel As Integer, ByVal colSel As Integer)
-            MoveTo(row, col, rowSel, colSel, True)
+            MoveTo(row, col, rowSel, colSel)
         End Sub
 
         ''' <summary>
@@ -361,16 +361,16 @@ Namespace Global.C1.Win.C1FlexGrid
         ''' can cancel), LeaveCell (Row/Col still the old cell), then RowColChange, SelChange,
         ''' AfterRowColChange, AfterSelChange.
         ''' </summary>
-        Private Sub MoveTo(ByVal row As Integer, ByVal col As Integer, ByVal rowSel As Integer, ByVal colSel As Integer, ByVal show As Boolean)
+        Private Sub MoveTo(ByVal row As Integer, ByVal col As Integer, ByVal rowSel As Integer, ByVal colSel As Integer)
             row = Clamp(row, _rows.Count) : rowSel = Clamp(rowSel, _rows.Count)
             col = Clamp(col, _cols.Count) : colSel = Clamp(colSel, _cols.Count)
             If _selectionMode = SelectionModeEnum.Cell OrElse _selectionMode = SelectionModeEnum.Row OrElse _selectionMode = SelectionModeEnum.Column Then
                 rowSel = row : colSel = col
             End If
-            Dim cursorMoves As Boolean = row <> _row OrElse col <> _col
-            Dim selMoves As Boolean = cursorMoves OrElse rowSel <> _rowSel OrElse colSel <> _colSel
-            If Not selMoves Then Return
+            If row = _row AndAlso col = _col AndAlso rowSel = _rowSel AndAlso colSel = _colSel Then Return
             FinishEditing(True)
+            Dim cursorMoves As Boolean = row <> _row OrElse col <> _col
+            If Not cursorMoves AndAlso rowSel = _rowSel AndAlso colSel = _colSel Then Return
             Dim oldCursor As New CellRange(Me, _row, _col, _row, _col)
             Dim newCursor As New CellRange(Me, row, col, row, col)
             Dim oldSel As CellRange = Selection
@@ -385,7 +385,7 @@ Namespace Global.C1.Win.C1FlexGrid
             If es.Cancel Then Return
             If cursorMoves Then RaiseEvent LeaveCell(Me, EventArgs.Empty)
             _row = row : _col = col : _rowSel = rowSel : _colSel = colSel
-            If show Then ShowCell(rowSel, colSel)
+            ShowCell(rowSel, colSel)
             Invalidate()
             If cursorMoves Then RaiseEvent RowColChange(Me, EventArgs.Empty)
             RaiseEvent SelChange(Me, EventArgs.Empty)
@@ -840,7 +840,7 @@ Namespace Global.C1.Win.C1FlexGrid
                 Cursor = If(ResizeColAt(e.Location) >= 0, Cursors.VSplit, Cursors.Default)
             End If
             If _dragging AndAlso e.Button = MouseButtons.Left AndAlso _mouseRow >= _rows.Fixed AndAlso _mouseCol >= _cols.Fixed Then
-                If _mouseRow <> _rowSel OrElse _mouseCol <> _colSel Then MoveTo(_row, _col, _mouseRow, _mouseCol, True)
+                If _mouseRow <> _rowSel OrElse _mouseCol <> _colSel Then MoveTo(_row, _col, _mouseRow, _mouseCol)
             End If
             MyBase.OnMouseMove(e)
         End Sub
@@ -863,9 +863,9 @@ Namespace Global.C1.Win.C1FlexGrid
                     If r >= _rows.Fixed AndAlso c >= _cols.Fixed Then
                         Dim wasCursor As Boolean = r = _row AndAlso c = _col
                         If (ModifierKeys And Keys.Shift) <> 0 AndAlso _row >= 0 Then
-                            MoveTo(_row, _col, r, c, True)
+                            MoveTo(_row, _col, r, c)
                         Else
-                            MoveTo(r, c, r, c, True)
+                            MoveTo(r, c, r, c)
                         End If
                         _dragging = True
                         If _row = r AndAlso _col = c Then
@@ -932,7 +932,7 @@ Namespace Global.C1.Win.C1FlexGrid
                     Return
             End Select
             e.Handled = True
-            If e.Shift Then MoveTo(_row, _col, r, c, True) Else MoveTo(r, c, r, c, True)
+            If e.Shift Then MoveTo(_row, _col, r, c) Else MoveTo(r, c, r, c)
         End Sub
 
         Protected Overrides Sub OnKeyPress(ByVal e As KeyPressEventArgs)
