@@ -1,5 +1,14 @@
 ' Test helpers: a fresh data folder for the program, the sign-in as a user makes it, and the
 ' closing of the dialogs that the program opens while a test runs.
+'
+' Quick start for a test of a job behind the sign-in (each starts from a fresh Daten folder):
+'     Dim haupt As Lanroto.frmJahresplan = Umgebung.Beispiel()       ' example user Beispiel/beispiel
+'     Dim haupt As Lanroto.frmJahresplan = Umgebung.NeuerBenutzer()  ' new user Lehrer/lehrer, empty data
+'     ... work the main window (call its handlers inside Umgebung.Dialoge(answer, Sub() ...)) ...
+'     haupt.Dispose()
+' Never close frmJahresplan or frmPasswort, nor call Verwaltung.Ende or a path that ends the
+' program: their Closing/Closed handlers run VB's End, which ends the test runner. Dispose them.
+' A fresh install shows the new-user form first: Anmelden fills it as a user does (see there).
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Public Module Umgebung
@@ -31,18 +40,36 @@ Public Module Umgebung
     ''' <summary>Runs the action; each modal dialog or message box it opens is closed with the
     ''' answer. Returns the texts of those dialogs (for a message box its message).</summary>
     Public Function Dialoge(ByVal antwort As DialogResult, ByVal aktion As Action) As List(Of String)
+        Return Dialoge(antwort, aktion, Nothing)
+    End Function
+
+    ''' <summary>As above; bedienen first gets each modal dialog (after it has opened, outside the
+    ''' timer, so the messages it raises are closed too) and returns True when it has worked the
+    ''' dialog itself, False to have it closed with the answer.</summary>
+    Public Function Dialoge(ByVal antwort As DialogResult, ByVal aktion As Action, ByVal bedienen As Func(Of Form, Boolean)) As List(Of String)
         Dim texte As New List(Of String)
+        Dim gesehen As New HashSet(Of Form)
+        Dim fehler As Exception = Nothing
         Dim uhr As New Timer With {.Interval = 50}
         AddHandler uhr.Tick, Sub()
                                  For Each dialog As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                     If dialog.Modal AndAlso dialog.DialogResult = DialogResult.None Then
+                                     If dialog.Modal AndAlso dialog.DialogResult = DialogResult.None AndAlso gesehen.Add(dialog) Then
                                          Dim meldung As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
                                          texte.Add(If(meldung Is Nothing, dialog.Text, CStr(meldung.GetValue(dialog))))
-                                         dialog.DialogResult = antwort
+                                         If bedienen Is Nothing Then
+                                             dialog.DialogResult = antwort
+                                         Else
+                                             dialog.BeginInvoke(Sub()
+                                                                    Try
+                                                                        If Not bedienen(dialog) Then dialog.DialogResult = antwort
+                                                                    Catch ex As Exception
+                                                                        If fehler Is Nothing Then fehler = ex
+                                                                    End Try
+                                                                End Sub)
+                                         End If
                                      End If
                                  Next
                              End Sub
-        Dim fehler As Exception = Nothing
         Dim fehlerMelden As Threading.ThreadExceptionEventHandler = Sub(sender, e) If fehler Is Nothing Then fehler = e.Exception
         AddHandler Application.ThreadException, fehlerMelden
         uhr.Start()
@@ -57,12 +84,37 @@ Public Module Umgebung
         Return texte
     End Function
 
-    ''' <summary>Signs in through the sign-in form as a user does (on a fresh install the new-user
-    ''' form comes first and is closed with OK). Returns the main window, or Nothing when the
-    ''' sign-in was refused; meldungen gets the texts of the messages shown.</summary>
+    ''' <summary>Works the new-user form (frmNeuerBenutzer) as a user does: the user name (Nothing
+    ''' keeps the proposed one), password and confirmation, each box left so that its check runs,
+    ''' then OK. Run it inside Dialoge, which closes the messages it raises.</summary>
+    Public Sub NeuerBenutzerEintragen(ByVal form As Lanroto.frmNeuerBenutzer, ByVal benutzer As String, ByVal kennwort As String, Optional ByVal bestaetigung As String = Nothing)
+        If benutzer IsNot Nothing Then
+            form.txtBenutzer.Focus()
+            form.txtBenutzer.Text = benutzer
+        End If
+        form.txtPasswortNeu.Focus()
+        form.txtPasswortNeu.Text = kennwort
+        form.txtPasswortBis.Focus()
+        form.txtPasswortBis.Text = If(bestaetigung, kennwort)
+        form.cmdOKNeuerBenutzer.Focus()
+        form.cmdOKNeuerBenutzer.PerformClick()
+    End Sub
+
+    ''' <summary>Signs in through the sign-in form as a user does. On a fresh install the new-user
+    ''' form comes first: it gets this user and password, or, when the user exists already (as
+    ''' Beispiel does), its proposed user name and this password. Returns the main window (the
+    ''' day overview frmTagesInfo shown after it is closed), or Nothing when the sign-in was
+    ''' refused; meldungen gets the texts of the dialogs and messages shown.</summary>
     Public Function Anmelden(ByVal benutzer As String, ByVal kennwort As String, Optional ByVal meldungen As List(Of String) = Nothing) As Lanroto.frmJahresplan
         Dim anmeldung As New Lanroto.frmPasswort
-        Dim texte As List(Of String) = Dialoge(DialogResult.OK, Sub() anmeldung.Show())
+        Dim ersterBenutzer As Func(Of Form, Boolean) =
+            Function(dialog)
+                If Not TypeOf dialog Is Lanroto.frmNeuerBenutzer Then Return False
+                Dim vorhanden As Boolean = Lanroto.modLehrerkalenderIni.dsLehrerkalender.Tables("Grundeinstellungen").Select("Benutzer='" & benutzer.Replace("'", "''") & "'").Length > 0
+                NeuerBenutzerEintragen(DirectCast(dialog, Lanroto.frmNeuerBenutzer), If(vorhanden, Nothing, benutzer), kennwort)
+                Return True
+            End Function
+        Dim texte As List(Of String) = Dialoge(DialogResult.OK, Sub() anmeldung.Show(), ersterBenutzer)
         anmeldung.txtBenutzer.Text = benutzer
         anmeldung.txtPasswort.Text = kennwort
         texte.AddRange(Dialoge(DialogResult.OK, Sub() anmeldung.cmdOK.PerformClick()))
@@ -70,6 +122,19 @@ Public Module Umgebung
         Dim haupt As Lanroto.frmJahresplan = Application.OpenForms.OfType(Of Lanroto.frmJahresplan)().LastOrDefault()
         If Not anmeldung.IsDisposed Then anmeldung.Dispose()
         Return haupt
+    End Function
+
+    ''' <summary>A fresh install, signed in as the example user Beispiel/beispiel.</summary>
+    Public Function Beispiel() As Lanroto.frmJahresplan
+        Neu()
+        Return Anmelden("Beispiel", "beispiel")
+    End Function
+
+    ''' <summary>A fresh install, signed in as the new user Lehrer/lehrer that the new-user form
+    ''' created (empty data).</summary>
+    Public Function NeuerBenutzer() As Lanroto.frmJahresplan
+        Neu()
+        Return Anmelden("Lehrer", "lehrer")
     End Function
 
 End Module

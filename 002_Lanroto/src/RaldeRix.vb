@@ -141,9 +141,9 @@ Public Class RaldeRix
         alstEnvironmentNewLine.Add(Mid(Text, 1, dIntIndexOf1))
         Do
             iLaufI = iLaufI + 1
-            ' The +2 steps over the two characters of Environment.NewLine (CR LF). The clamp keeps
+            ' Steps over the line break (CR LF on Windows, LF on Mono). The clamp keeps
             ' the start index inside the text.
-            dIntIndexOf1 = dIntIndexOf1 + 2
+            dIntIndexOf1 = dIntIndexOf1 + Environment.NewLine.Length
             If dIntIndexOf1 > Text.Length Then
                 dIntIndexOf1 = Text.Length
             End If
@@ -153,17 +153,17 @@ Public Class RaldeRix
                 Exit Do
             Else
                 dIntEnvironmentNewLine(iLaufI) = dIntIndexOf1
-                ' The start is the previous break + 2 for CR LF + 1 for Mid's 1-based index. The
-                ' length is the gap minus the two break characters. For "ab", CrLf, "cd", CrLf,
+                ' The start is the previous break + its length + 1 for Mid's 1-based index. The
+                ' length is the gap minus the break characters. For "ab", CrLf, "cd", CrLf,
                 ' "ef" the breaks are at 2 and 6, giving Mid(Text, 5, 2) = "cd".
-                alstEnvironmentNewLine.Add(Mid(Text, dIntEnvironmentNewLine(iLaufI - 1) + 2 + 1, dIntEnvironmentNewLine(iLaufI) - dIntEnvironmentNewLine(iLaufI - 1) - 2))
+                alstEnvironmentNewLine.Add(Mid(Text, dIntEnvironmentNewLine(iLaufI - 1) + Environment.NewLine.Length + 1, dIntEnvironmentNewLine(iLaufI) - dIntEnvironmentNewLine(iLaufI - 1) - Environment.NewLine.Length))
             End If
 
         Loop While dIntIndexOf1 > 0
 
         If iLaufI > 1 Then
             ' Takes the text after the last break. In the example, Mid(Text, 9) gives "ef".
-            alstEnvironmentNewLine.Add(Mid(Text, dIntEnvironmentNewLine(iLaufI - 1) + 2 + 1))
+            alstEnvironmentNewLine.Add(Mid(Text, dIntEnvironmentNewLine(iLaufI - 1) + Environment.NewLine.Length + 1))
         End If
 
         For Each strNewText In alstEnvironmentNewLine

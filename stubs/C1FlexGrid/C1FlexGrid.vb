@@ -41,6 +41,8 @@ Namespace Global.C1.Win.C1FlexGrid
         Private _scrollBars As ScrollBars = ScrollBars.Both
 
         Public AllowEditing As Boolean = True
+        ' Kept as the designer sets them; the program sorts in code and shows no sort glyphs, and
+        ' nothing here sorts on a header click, drags columns or sizes them by content.
         Public AllowSorting As AllowSortingEnum = AllowSortingEnum.SingleColumn
         Public AllowResizing As AllowResizingEnum = AllowResizingEnum.Columns
         Public AllowDragging As AllowDraggingEnum = AllowDraggingEnum.Columns
