@@ -9,6 +9,8 @@
 ' Never close frmJahresplan or frmPasswort, nor call Verwaltung.Ende or a path that ends the
 ' program: their Closing/Closed handlers run VB's End, which ends the test runner. Dispose them.
 ' A fresh install shows the new-user form first: Anmelden fills it as a user does (see there).
+' Each Anmelden is a new start of the program on the same data, so "after a new start" is
+' haupt.Dispose() and Umgebung.Anmelden(user, password) again.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Public Module Umgebung
@@ -22,10 +24,28 @@ Public Module Umgebung
         Kopieren(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Daten"), IO.Path.Combine(ziel, "Daten"))
         Lanroto.Verwaltung.ExecutableVerzeichnisname = ziel & IO.Path.DirectorySeparatorChar
         Environment.CurrentDirectory = ziel
-        Lanroto.Passwort.BenutzerPfad = Nothing
-        Lanroto.NeuerBenutzer.Besitzername = Nothing
+        Neustart()
         Return ziel
     End Function
+
+    ''' <summary>A new start of the program on the same data: its shared state as at its start.
+    ''' The Windows folder that the trial check reads (SystemRoot) is a fresh one, so the check
+    ''' finds a first start and the trial runs: on this machine a start with the folder of an
+    ''' earlier start finds the trial ended (Mono does not set a file's creation time).</summary>
+    Private Sub Neustart()
+        Dim windows As String = IO.Path.Combine(IO.Path.GetDirectoryName(Application.ExecutablePath), "SystemRoot")
+        If IO.Directory.Exists(windows) Then IO.Directory.Delete(windows, True)
+        IO.Directory.CreateDirectory(windows)
+        Environment.SetEnvironmentVariable("SystemRoot", windows)
+        ' The shared fields of the sign-in classes get their start values again.
+        For Each klasse As Type In {GetType(Lanroto.Passwort), GetType(Lanroto.NeuerBenutzer)}
+            For Each feld As FieldInfo In klasse.GetFields(BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic)
+                If Not feld.IsLiteral AndAlso Not feld.IsInitOnly Then feld.SetValue(Nothing, Nothing)
+            Next
+            If klasse.TypeInitializer IsNot Nothing Then klasse.TypeInitializer.Invoke(Nothing, Nothing)
+        Next
+        Lanroto.modLehrerkalenderIni.boolTrzydziesciDni = False
+    End Sub
 
     Private Sub Kopieren(ByVal von As String, ByVal nach As String)
         IO.Directory.CreateDirectory(nach)
@@ -53,7 +73,7 @@ Public Module Umgebung
         Dim uhr As New Timer With {.Interval = 50}
         AddHandler uhr.Tick, Sub()
                                  For Each dialog As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                     If dialog.Modal AndAlso dialog.DialogResult = DialogResult.None AndAlso gesehen.Add(dialog) Then
+                                     If dialog.Modal AndAlso dialog.Visible AndAlso dialog.DialogResult = DialogResult.None AndAlso gesehen.Add(dialog) Then
                                          Dim meldung As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
                                          texte.Add(If(meldung Is Nothing, dialog.Text, CStr(meldung.GetValue(dialog))))
                                          If bedienen Is Nothing Then
@@ -100,13 +120,16 @@ Public Module Umgebung
         form.cmdOKNeuerBenutzer.PerformClick()
     End Sub
 
-    ''' <summary>Signs in through the sign-in form as a user does. On a fresh install the new-user
+    ''' <summary>Starts the program anew (Neustart) and signs in through the sign-in form as a
+    ''' user does. On a fresh install the new-user
     ''' form comes first: it gets this user and password, or, when the user exists already (as
     ''' Beispiel does), its proposed user name and this password. Returns the main window (the
     ''' day overview frmTagesInfo shown after it is closed), or Nothing when the sign-in was
     ''' refused; meldungen gets the texts of the dialogs and messages shown.</summary>
     Public Function Anmelden(ByVal benutzer As String, ByVal kennwort As String, Optional ByVal meldungen As List(Of String) = Nothing) As Lanroto.frmJahresplan
+        Neustart()
         Dim anmeldung As New Lanroto.frmPasswort
+        Dim vorher As List(Of Lanroto.frmJahresplan) = Application.OpenForms.OfType(Of Lanroto.frmJahresplan)().ToList()
         Dim ersterBenutzer As Func(Of Form, Boolean) =
             Function(dialog)
                 If Not TypeOf dialog Is Lanroto.frmNeuerBenutzer Then Return False
@@ -119,7 +142,7 @@ Public Module Umgebung
         anmeldung.txtPasswort.Text = kennwort
         texte.AddRange(Dialoge(DialogResult.OK, Sub() anmeldung.cmdOK.PerformClick()))
         If meldungen IsNot Nothing Then meldungen.AddRange(texte)
-        Dim haupt As Lanroto.frmJahresplan = Application.OpenForms.OfType(Of Lanroto.frmJahresplan)().LastOrDefault()
+        Dim haupt As Lanroto.frmJahresplan = Application.OpenForms.OfType(Of Lanroto.frmJahresplan)().Except(vorher).LastOrDefault()
         If Not anmeldung.IsDisposed Then anmeldung.Dispose()
         Return haupt
     End Function

@@ -475,7 +475,7 @@ Public Class Grundeinstellungen
 
                     If arrDataRows.Length > 0 Then
                         intAendern = 1
-                        If alstGrundeinstellungenChangeItem.Count > 1 Then
+                        If alstGrundeinstellungenChangeItem.Count > 0 Then
                             ' The grid rows are scanned from row 1 for the row whose column 2
                             ' holds the old name, and its visible values are copied. The scan
                             ' stops right after that row or after the last row.
@@ -521,7 +521,7 @@ Public Class Grundeinstellungen
 
         cmdOk(flgrFach, cmdNeuFach, cmdLoeschenFach, cmdAendernFach, flgrKlasse, cmdNeuKlasse, cmdLoeschenKlasse, cmdAendernKlasse, flgrRaum, cmdNeuRaum, cmdLoeschenRaum, cmdAendernRaum, flgrAufsichtsbereich, cmdNeuAufsichtsbereich, cmdLoeschenAufsichtsbereich, cmdAendernAufsichtsbereich, flgrAllgemein, cmdNeuAllgemein, cmdLoeschenAllgemein, cmdAendernAllgemein, cmdOkAllgemein, StatusBarPanelRight, cboBundesland)
 
-        cmdAbbrechen(cmdNeuAllgemein, txtErstesHalbJahrEnde, cboBundeslandGEin, _
+        cmdAbbrechen(cmdAendernAllgemein, txtErstesHalbJahrEnde, cboBundeslandGEin, _
                     cmdNeuFach, cmdLoeschenFach, cmdAendernFach, _
                     cmdNeuKlasse, cmdLoeschenKlasse, cmdAendernKlasse, _
                     cmdNeuRaum, cmdLoeschenRaum, cmdAendernRaum, _

@@ -557,10 +557,10 @@ Public Class Message
 		End Function
 
 		Public Shared Function KeineDemo() As DialogResult
-			' ExecutableVerzeichnisname is joined directly to "Demo\", so it has to end with a
+			' ExecutableVerzeichnisname is joined directly to "Daten\Demo\" (where Hilfe.Demo looks), so it has to end with a
 			' path separator for the shown folder to read as one path.
 			Return MessageBox.Show("Um die Präsentation von  L-N-K  starten zu können, muss die Offline-Präsentations-Datei nach der Installation von L-N-K, " & System.Environment.NewLine & System.Environment.NewLine & _
-			 System.Environment.NewLine & "in das Installations-Verzeichnis:  " & Lanroto.Verwaltung.ExecutableVerzeichnisname & "Demo\  kopiert werden." & System.Environment.NewLine & System.Environment.NewLine & _
+			 System.Environment.NewLine & "in das Installations-Verzeichnis:  " & Lanroto.Verwaltung.ExecutableVerzeichnisname & "Daten\Demo\  kopiert werden." & System.Environment.NewLine & System.Environment.NewLine & _
 			System.Environment.NewLine & "Sie finden die Offline-Präsentations-Datei auf der Internet-Seite http://" & strwwwlnkde & "/  bzw. auf der L-N-K CD." & System.Environment.NewLine & " ", strProgrammName & " / Hilfe", MessageBoxButtons.OK, MessageBoxIcon.Information)
 		End Function
 

@@ -10,7 +10,7 @@ Public Class NeuerBenutzer
     ''' The first name defaults to a single space, and this class only ever writes a space to it.
     ''' </summary>
     Private Shared strBesitzervorname As String = " "
-    Private Shared strBesitzername As String = " "
+    Private Shared strBesitzername As String = Nothing
     Private Shared strUrheberrecht As String
 
     Public Shared Sub DBSpeichern()

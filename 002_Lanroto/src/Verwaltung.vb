@@ -857,8 +857,10 @@ Public Class Verwaltung
         strAlle = ExecutableVerzeichnisname & "Daten"
         strBenutzerPfad = strAlle & "\" & Passwort.BenutzerPfad
 
+        System.IO.File.Copy(strBenutzerPfad & "\Lanroto01.mdb", strBenutzerPfad & "\Lanroto01.wlnk", True)
         System.IO.File.Copy(strBenutzerPfad & "\Lanroto02.mdb", strBenutzerPfad & "\Lanroto02.wlnk", True)
         System.IO.File.Copy(strBenutzerPfad & "\Lanroto04.mdb", strBenutzerPfad & "\Lanroto04.wlnk", True)
+        System.IO.File.Copy(strBenutzerPfad & "\Lanroto07.mdb", strBenutzerPfad & "\Lanroto07.wlnk", True)
 
         Message.Verwaltung.BenutzerArchivOK()
 
@@ -869,9 +871,9 @@ Public Class Verwaltung
         Dim HoldIndex As Integer
         Dim sTmp As String
         Dim sPN As String
-        sTmp = Application.ExecutablePath.ToLower
+        sTmp = Application.ExecutablePath
         sPN = Application.ProductName.ToLower
-        HoldIndex = sTmp.IndexOf(sPN)
+        HoldIndex = sTmp.ToLower.IndexOf(sPN)
         sTmp = sTmp.Remove(HoldIndex, sPN.Length + 4)
         ExecutableVerzeichnisname = sTmp
 

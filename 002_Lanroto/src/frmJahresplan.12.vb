@@ -562,7 +562,7 @@ Partial Public Class frmJahresplan
         datAktuellertag = Verwaltung.Datum(flgrSchultag, 0, 0)
         ' The wait cursor covers only the refill of the year calendar.
         Cursor = Cursors.WaitCursor
-        Jahresplan.GridFuellen(flgrJahresplan, Schuljahr.Begin(datAktuellertag), False)
+        Jahresplan.GridFuellen(flgrJahresplan, Schuljahr.Begin(datAktuellertag), True)
         Cursor = Cursors.Default
 
         ' The frame is placed after the refill because its position is taken from flgrJahresplan.

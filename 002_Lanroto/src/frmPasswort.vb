@@ -25,6 +25,7 @@ Partial Public Class frmPasswort
 		Me.Location = New System.Drawing.Point(System.Windows.Forms.Screen.PrimaryScreen.Bounds.Width / 2 - Me.Width / 2, System.Windows.Forms.Screen.PrimaryScreen.Bounds.Height / 2 - 8)
 		
 		'---- Lesen der einzelnen Tabellen aus Backend
+		Verwaltung.PathExecutableVerzeichnisname()
 		NeuerBenutzer.Neu()
 		
 		'---- Passwort für öffnen der DB
@@ -43,6 +44,8 @@ Partial Public Class frmPasswort
 			' any sign-in.
 			Dim frm3 As New frmNeuerBenutzer
 			frm3.ShowDialog()
+			' The new-user form ends by Hide, after which Mono leaves this form disabled.
+			Me.Enabled = True
 		End If
 		
 		txtBenutzer.Select()

@@ -81,9 +81,10 @@ Partial Public Class frmProgInfo
 	'----------------------------------------------------------------------------
 #Region " cmdOKInfo  - Schliessen"
 	Private Sub cmdOKInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOKInfo.Click
-		' The form is only hidden, not disposed. Load runs once per instance, so reopening the
-		' same instance shows the values read at first show.
-		Me.Hide()
+		' Ends the dialog without disposing it (a plain Hide leaves the main window disabled under
+		' Mono). Load runs once per instance, so reopening the same instance shows the values read at
+		' first show.
+		Me.DialogResult = DialogResult.OK
 	End Sub
 #End Region
 

@@ -87,7 +87,7 @@ Namespace Global.C1.Win.C1FlexGrid
                 Return _cols
             End Get
             Set(ByVal value As ColumnCollection)
-                _cols = value : _cols.Attach(Me) : CountChanged()
+                _cols = value : _cols.Attach(Me) : _col = -1 : _colSel = -1 : CountChanged() ' cursor to the first scrollable column
             End Set
         End Property
         Public Property Styles() As CellStyleCollection
@@ -733,7 +733,8 @@ Namespace Global.C1.Win.C1FlexGrid
         Private Sub DrawCell(ByVal g As Graphics, ByVal rc As Rectangle, ByVal row As Integer, ByVal col As Integer, ByVal printing As Boolean, ByVal mr As CellRange)
             Dim isCursor As Boolean = Not printing AndAlso _row >= mr.r1 AndAlso _row <= mr.r2 AndAlso _col = col
             Dim selected As Boolean = Not printing AndAlso (IsSelected(row, col) OrElse (isCursor AndAlso IsSelected(_row, col)))
-            Dim d As Dictionary(Of String, Object) = Compose(row, col, selected, isCursor AndAlso row >= _rows.Fixed AndAlso col >= _cols.Fixed)
+            ' without a focus rectangle the cursor cell is painted with the Highlight style only
+            Dim d As Dictionary(Of String, Object) = Compose(row, col, selected, isCursor AndAlso row >= _rows.Fixed AndAlso col >= _cols.Fixed AndAlso _focusRect <> FocusRectEnum.None)
             Using b As New SolidBrush(CType(d("BackColor"), Color))
                 g.FillRectangle(b, rc)
             End Using
@@ -873,10 +874,14 @@ Namespace Global.C1.Win.C1FlexGrid
                         If _row = r AndAlso _col = c Then
                             If _cols(c).DataType Is GetType(Boolean) Then
                                 ToggleCheck(r, c)
-                            ElseIf wasCursor AndAlso Not String.IsNullOrEmpty(_cols(c).ComboList) Then
+                            ElseIf wasCursor AndAlso Not String.IsNullOrEmpty(_cols(c).ComboList) AndAlso CanEdit(r, c) Then
                                 StartEditing(r, c)
                             End If
                         End If
+                    ElseIf r < _rows.Fixed AndAlso c >= _cols.Fixed AndAlso _rows.Count > _rows.Fixed _
+                           AndAlso _selectionMode = SelectionModeEnum.Default AndAlso AllowSorting = AllowSortingEnum.None Then
+                        ' Default mode without sorting: a click on a column header selects the whole column.
+                        MoveTo(_rows.Fixed, c, _rows.Count - 1, c)
                     End If
                 End If
             End If
@@ -891,7 +896,7 @@ Namespace Global.C1.Win.C1FlexGrid
         Protected Overrides Sub OnDoubleClick(ByVal e As EventArgs)
             MyBase.OnDoubleClick(e)
             If _editor Is Nothing AndAlso _row >= _rows.Fixed AndAlso _col >= _cols.Fixed AndAlso _row = _mouseRow AndAlso _col = _mouseCol _
-               AndAlso _cols(_col).DataType IsNot GetType(Boolean) Then StartEditing(_row, _col)
+               AndAlso _cols(_col).DataType IsNot GetType(Boolean) AndAlso CanEdit(_row, _col) Then StartEditing(_row, _col)
         End Sub
 
         Protected Overrides Sub OnMouseWheel(ByVal e As MouseEventArgs)
@@ -925,7 +930,7 @@ Namespace Global.C1.Win.C1FlexGrid
                 Case Keys.PageUp : r = NextVisibleRow(r, -Math.Max(1, DataHeight() \ DefaultRowHeight - 1))
                 Case Keys.PageDown : r = NextVisibleRow(r, Math.Max(1, DataHeight() \ DefaultRowHeight - 1))
                 Case Keys.F2, Keys.Enter
-                    If _cols(_col).DataType IsNot GetType(Boolean) Then StartEditing(_row, _col)
+                    If _cols(_col).DataType IsNot GetType(Boolean) AndAlso CanEdit(_row, _col) Then StartEditing(_row, _col)
                     e.Handled = True : Return
                 Case Keys.Space
                     If _cols(_col).DataType Is GetType(Boolean) Then ToggleCheck(_row, _col) : e.Handled = True
@@ -940,7 +945,7 @@ Namespace Global.C1.Win.C1FlexGrid
         Protected Overrides Sub OnKeyPress(ByVal e As KeyPressEventArgs)
             MyBase.OnKeyPress(e)
             If e.Handled OrElse _editor IsNot Nothing OrElse Char.IsControl(e.KeyChar) OrElse e.KeyChar = " "c AndAlso _col >= 0 AndAlso _cols(_col).DataType Is GetType(Boolean) Then Return
-            If _row >= _rows.Fixed AndAlso _col >= _cols.Fixed AndAlso StartEditing(_row, _col) Then
+            If CanEdit(_row, _col) AndAlso StartEditing(_row, _col) Then
                 Dim tb As TextBox = TryCast(_editor, TextBox)
                 If tb IsNot Nothing Then
                     tb.Text = e.KeyChar.ToString()
@@ -991,11 +996,12 @@ Namespace Global.C1.Win.C1FlexGrid
             RaiseEvent AfterEdit(Me, New RowColEventArgs(row, col))
         End Sub
 
-        ''' <summary>Moves the cursor to the cell and opens its editor; False when the cell cannot be edited.</summary>
+        ''' <summary>Moves the cursor to the cell and opens its editor, also where AllowEditing is off (the user's own
+        ''' keys and clicks ask CanEdit first); False when the cursor cannot reach the cell.</summary>
         Public Function StartEditing(ByVal row As Integer, ByVal col As Integer) As Boolean
             FinishEditing(True)
             If row <> _row OrElse col <> _col Then [Select](row, col)
-            If Not CanEdit(row, col) OrElse row <> _row OrElse col <> _col Then Return False
+            If row <> _row OrElse col <> _col Then Return False
             If _cols(col).DataType Is GetType(Boolean) Then Return False
             Dim e As New RowColEventArgs(row, col)
             RaiseEvent BeforeEdit(Me, e)

@@ -1,0 +1,195 @@
+' Jobs 7 and 8 of PLAN.md: school week (lessons once or weekly, Konferenz, supervision), school day
+' and lesson contents, day info; through frmJahresplan's menus and buttons.
+Public Class SchulwocheTests
+
+    ' As the user pages the year plan to datum's school year (cboJahr) and clicks the day in it.
+    Private Shared Sub Tag(ByVal haupt As Lanroto.frmJahresplan, ByVal datum As Date)
+        haupt.cboJahr.Items.Add(datum.AddMonths(-7).Year)
+        haupt.cboJahr.SelectedIndex = haupt.cboJahr.Items.Count - 1
+        Dim plan As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrJahresplan
+        Dim zeile As Integer = Enumerable.Range(1, 12).First(Function(r) CDate(plan(r, 39)).Month = datum.Month)
+        plan.Select(zeile, Enumerable.Range(1, 38).First(Function(c) CStr(plan(zeile, c)) = CStr(datum.Day)))
+    End Sub
+
+    ' The day in the year plan, then the week tab shows its week.
+    Private Shared Sub Woche(ByVal haupt As Lanroto.frmJahresplan, ByVal datum As Date)
+        Tag(haupt, datum)
+        haupt.TabControlModule.SelectedTab = haupt.TabPageSchulwoche
+    End Sub
+
+    ' The user's right click on a cell of the week grid (a first click closes open combo boxes).
+    Private Shared Sub Rechtsklick(ByVal haupt As Lanroto.frmJahresplan, ByVal zeile As Integer, ByVal spalte As Integer)
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrStundenplan
+        Dim x As Integer = grid.Cols(spalte).Width \ 2, y As Integer = grid.Rows(zeile).Height \ 2
+        For c As Integer = 0 To spalte - 1 : x += grid.Cols(c).Width : Next
+        For r As Integer = 0 To zeile - 1 : y += grid.Rows(r).Height : Next
+        Dim mausGedrueckt As MethodInfo = GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic)
+        If haupt.cb1Fach.Visible OrElse haupt.cb1AufsichtRaum.Visible Then mausGedrueckt.Invoke(grid, {New MouseEventArgs(MouseButtons.Right, 1, x, y, 0)})
+        mausGedrueckt.Invoke(grid, {New MouseEventArgs(MouseButtons.Right, 1, x, y, 0)})
+    End Sub
+
+    Private Shared Function Stunden(ByVal datum As Date, ByVal stunde As Integer) As DataRow()
+        Return Lanroto.modLehrerkalenderIni.dsLehrerkalender.Tables("Stunden").Select("Datum = #" & datum.ToString("M\/d\/yyyy") & "# AND Stunde = " & stunde)
+    End Function
+
+    ' What the user's click on a control raises.
+    Private Shared Sub Klicken(ByVal steuerelement As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(steuerelement, {EventArgs.Empty})
+    End Sub
+
+    Private Shared Sub Verlassen(ByVal steuerelement As Control)
+        GetType(Control).GetMethod("OnLeave", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(steuerelement, {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub WoechentlicheStundeStehtAnJedemSchultagOhneFerien()
+        Dim haupt As Lanroto.frmJahresplan = Umgebung.Beispiel()
+        Woche(haupt, #12/16/2003#)
+        Rechtsklick(haupt, Lanroto.Stunden.StundenReihe(2), DayOfWeek.Tuesday)
+        haupt.cmnuStundeItemStundeWoechentlich.PerformClick()
+        haupt.cb1Fach.SelectedItem = "Deutsch"
+        haupt.cb1Klasse.SelectedItem = "5a"
+        haupt.cb1Raum.SelectedItem = "101"
+        For Each tag As Date In {#12/16/2003#, #1/6/2004#, #1/27/2004#}
+            Assert.Equal("5a", CStr(Assert.Single(Stunden(tag, 2))("Klasse")))
+        Next
+        ' The Christmas holidays stay free, and the lesson ends with the first half-year.
+        Assert.Empty(Stunden(#12/23/2003#, 2))
+        Assert.Empty(Stunden(#12/30/2003#, 2))
+        Assert.Empty(Stunden(#2/3/2004#, 2))
+        For i As Integer = 1 To 3
+            haupt.cmdWocheweiter.PerformClick()
+        Next
+        Assert.Equal("6.01.2004", CStr(haupt.flgrStundenplan(1, 2)))
+        Assert.StartsWith("Deutsch" & Environment.NewLine & "5a" & Environment.NewLine & "101", CStr(haupt.flgrStundenplan(5, 2)))
+        haupt.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub EinzelstundeAendernKopierenEinfuegenLoeschen()
+        Dim haupt As Lanroto.frmJahresplan = Umgebung.Beispiel()
+        Woche(haupt, #8/18/2003#)
+        Rechtsklick(haupt, 3, 1)
+        haupt.cmnuStundeItemStundeAendernEinzel.PerformClick()
+        ' The cell's lines come back into the combo boxes.
+        Assert.Equal({"Deutsch", "5a", "101"}, {haupt.cb1Fach.Text, haupt.cb1Klasse.Text, haupt.cb1Raum.Text})
+        haupt.cb1Klasse.SelectedItem = "6b"
+        Assert.Equal("6b", CStr(Stunden(#8/18/2003#, 1)(0)("Klasse")))
+        Assert.Equal("5a", CStr(Stunden(#8/25/2003#, 1)(0)("Klasse")))
+        Rechtsklick(haupt, 3, 1)
+        haupt.cmnuStundeItemStundeKopieren.PerformClick()
+        Rechtsklick(haupt, 7, 1)
+        haupt.cmnuStundeItemStundeEinfügenEinzel.PerformClick()
+        Dim kopie As DataRow = Assert.Single(Stunden(#8/18/2003#, 3))
+        Assert.Equal({"Deutsch", "6b"}, {CStr(kopie("Fach")), CStr(kopie("Klasse"))})
+        Assert.StartsWith("Deutsch" & Environment.NewLine & "6b", CStr(haupt.flgrStundenplan(7, 1)))
+        Rechtsklick(haupt, 7, 1)
+        Dim texte As List(Of String) = Umgebung.Dialoge(DialogResult.Yes, Sub() haupt.cmnuStundeItemStundeLoeschenEinzel.PerformClick())
+        Assert.Equal({"Wollen Sie diese Stunde wirklich löschen?"}, texte)
+        Assert.Empty(Stunden(#8/18/2003#, 3))
+        Assert.Null(haupt.flgrStundenplan(7, 1))
+        haupt.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub FarbeVorFachUndKlasseWirdAbgewiesen()
+        Dim haupt As Lanroto.frmJahresplan = Umgebung.Beispiel()
+        Woche(haupt, #8/18/2003#)
+        Rechtsklick(haupt, 7, 1)
+        haupt.cmnuStundeItemStunde.PerformClick()
+        Dim texte As List(Of String) = Umgebung.Dialoge(DialogResult.OK, Sub() Klicken(haupt.cb1Farbe))
+        Assert.Equal({"Sie müssen vorher mindestens Klasse und Fach auswählen!"}, texte)
+        Assert.Empty(Stunden(#8/18/2003#, 3))
+        haupt.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub KonferenzBeimNeuenBenutzer()
+        Dim haupt As Lanroto.frmJahresplan = Umgebung.NeuerBenutzer()
+        Woche(haupt, #11/12/2003#)
+        Rechtsklick(haupt, 5, DayOfWeek.Wednesday)
+        ' The colour dialog opens; OK keeps its colour.
+        Umgebung.Dialoge(DialogResult.OK, Sub() haupt.cmnuStundeItemKonferenz.PerformClick())
+        Assert.Equal("Konferenz", CStr(Assert.Single(Stunden(#11/12/2003#, 2))("Fach")))
+        Assert.Empty(Stunden(#11/19/2003#, 2))
+        Assert.StartsWith("Konferenz" & Environment.NewLine & "Konferenz", CStr(haupt.flgrStundenplan(5, 3)))
+        haupt.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub NaechsteStundeDerKlasse()
+        ' cmdWocheweiterTag goes to the next lesson of the day grid's subject and class.
+        Dim haupt As Lanroto.frmJahresplan = Umgebung.Beispiel()
+        Tag(haupt, #1/8/2004#)
+        haupt.flgrSchultag.Select(3, Lanroto.Stunden.StundenReihe(2))
+        Klicken(haupt.flgrSchultag)
+        haupt.cmdWocheweiterTag.PerformClick()
+        Assert.Equal(#1/9/2004#, CDate(haupt.flgrSchultag(3, 26)))
+        Assert.StartsWith("Deutsch" & Environment.NewLine & "5a", CStr(haupt.flgrSchultag(haupt.flgrSchultag.Row, haupt.flgrSchultag.Col)))
+        haupt.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub AufsichtWoechentlichEinfuegenUndLoeschen()
+        Dim haupt As Lanroto.frmJahresplan = Umgebung.Beispiel()
+        Woche(haupt, #8/18/2003#)
+        Rechtsklick(haupt, 4, DayOfWeek.Monday)
+        haupt.cmnuFlgridAufsichtItemAufsichtWoechentlich.PerformClick()
+        haupt.cb1AufsichtRaum.SelectedItem = "Schulhof"
+        Assert.Equal("Schulhof", CStr(Assert.Single(Stunden(#1/26/2004#, 12))("Raum")))
+        Assert.Empty(Stunden(#12/22/2003#, 12))
+        haupt.cmdWocheweiter.PerformClick()
+        Assert.StartsWith("Schulhof", CStr(haupt.flgrStundenplan(4, 1)))
+        Rechtsklick(haupt, 4, DayOfWeek.Monday)
+        Umgebung.Dialoge(DialogResult.Yes, Sub() haupt.cmnuFlgridAufsichtItemLöschenWochentlich.PerformClick())
+        Assert.Single(Stunden(#8/18/2003#, 12))
+        Assert.Empty(Stunden(#8/25/2003#, 12))
+        Assert.Empty(Stunden(#1/26/2004#, 12))
+        haupt.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub StundeninhalteJeStundeGespeichert()
+        Dim haupt As Lanroto.frmJahresplan = Umgebung.Beispiel()
+        Tag(haupt, #1/8/2004#)
+        haupt.flgrSchultag.Select(3, Lanroto.Stunden.StundenReihe(1))
+        Klicken(haupt.flgrSchultag)
+        haupt.Vorhaben.Text = "Unit 3"
+        Verlassen(haupt.Vorhaben)
+        haupt.Plan.Text = "Test"
+        Verlassen(haupt.Plan)
+        haupt.HyperLink4.Text = "http://example.org/unit3"
+        Verlassen(haupt.HyperLink4)
+        haupt.cmdVorhabenUebernahme.PerformClick()
+        Assert.Equal("Unit 3", haupt.Durchgefuehrt.Text)
+        ' Another day and back: the lesson shows its contents again.
+        haupt.cmdTagweiter.PerformClick()
+        Assert.Equal("", haupt.Vorhaben.Text & haupt.HyperLink4.Text)
+        haupt.cmdTagzurueck.PerformClick()
+        Assert.Equal({"Unit 3", "Unit 3", "Test", "http://example.org/unit3"}, {haupt.Vorhaben.Text, haupt.Durchgefuehrt.Text, haupt.Plan.Text, haupt.HyperLink4.Text})
+        haupt.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub TagesInfoZeigtNachschreiber()
+        Dim haupt As Lanroto.frmJahresplan = Umgebung.Beispiel()
+        Woche(haupt, #9/26/2003#)
+        Dim zahl As String = Nothing, name As String = Nothing
+        Umgebung.Dialoge(DialogResult.OK,
+            Sub() GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(haupt.ToolBarTop, {New ToolBarButtonClickEventArgs(haupt.ToolBarButtonTagesInfo)}),
+            Function(dialog)
+                Dim info As Lanroto.frmTagesInfo = DirectCast(dialog, Lanroto.frmTagesInfo)
+                zahl = info.labNachschreiberZahl.Text
+                name = CStr(info.flgrNachschreiber(1, 0)) & " " & CStr(info.flgrNachschreiber(1, 2)) & " " & CStr(info.flgrNachschreiber(1, 3))
+                info.flgrNachschreiber(1, 4) = False
+                info.butOK.PerformClick()
+                Return True
+            End Function)
+        Assert.Equal("(1)", zahl)
+        Assert.Equal("Klein 5a Deutsch", name)
+        ' OK keeps the cleared tick.
+        Assert.Empty(Lanroto.modLehrerkalenderIni.dsLehrerkalender.Tables("NotenDaten").Select("Nachschreiber = true"))
+        haupt.Dispose()
+    End Sub
+
+End Class
