@@ -1,5 +1,7 @@
 ' Job 11 of PLAN.md: grades (tab Noten), assessments (frmBeurteilung), correction grades and the
 ' pupils of the grade list; through frmJahresplan's grid, menus and toolbar as a user works them.
+' The example data: school year 2003/2004, Deutsch in 5a with KA1 (3-, 26.9.), mdl1 (1-, 14.11.)
+' and KA2 (2, 12.3.) for Anna Bauer; the first half-year ends in February.
 Public Class NotenTests
 
     ' As the user pages the year plan to the school year 2003/2004 and opens the tab Noten: the
@@ -37,12 +39,8 @@ Public Class NotenTests
                                                  End Sub)
     End Function
 
-    ' The user's right click on a cell of the grade list, which sets up the context menu.
-    Private Shared Sub Rechtsklick(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal zeile As Integer, ByVal spalte As Integer)
-        Maus(grid, MouseButtons.Right, zeile, spalte)
-    End Sub
-
-    ' A mouse button pressed on a cell (a left one on a header cell selects its column).
+    ' A mouse button pressed on a cell: the right one sets up the context menu, the left one on a
+    ' header cell selects its column.
     Private Shared Sub Maus(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal taste As MouseButtons, ByVal zeile As Integer, ByVal spalte As Integer)
         Dim x As Integer = grid.Cols(spalte).Width \ 2, y As Integer = grid.Rows(zeile).Height \ 2
         For c As Integer = 0 To spalte - 1 : x += If(grid.Cols(c).Visible, grid.Cols(c).Width, 0) : Next
@@ -50,103 +48,213 @@ Public Class NotenTests
         Ereignis(grid, "OnMouseDown", New MouseEventArgs(taste, 1, x, y, 0))
     End Sub
 
-    Private Shared Function NotenDaten(ByVal schueler As Integer) As DataRow()
-        Return Lanroto.modLehrerkalenderIni.dsLehrerkalender.Tables("NotenDaten").Select("schuelernummer = " & schueler & " AND Klasse = '5a' AND Fach = 'Deutsch'")
-    End Function
+    ' A click on a toggle button of the grades' toolbar.
+    Private Shared Sub Knopf(ByVal haupt As Lanroto.frmJahresplan, ByVal knopf As ToolBarButton)
+        knopf.Pushed = Not knopf.Pushed
+        Ereignis(haupt.ToolBarTopNoten, "OnButtonClick", New ToolBarButtonClickEventArgs(knopf))
+    End Sub
 
-
-    ' Beurteilung einfügen from the grade list's menu; frmBeurteilung is filled as a user does.
-    ' methode Nothing keeps Einzelnoten, else Korrekturhilfe with that method and maximum.
-    Private Shared Function Beurteilen(ByVal haupt As Lanroto.frmJahresplan, ByVal menu As MenuItem, ByVal bezeichnung As String, ByVal gewichtung As String, ByVal kategorie As String, Optional ByVal methode As String = Nothing, Optional ByVal maximum As String = Nothing) As List(Of String)
+    ' The menu entry, with frmBeurteilung filled as a user does: bezeichnung and kategorie when
+    ' given, the weight, and for methode Korrekturhilfe with that method and maximum; then OK.
+    Private Shared Function Beurteilen(ByVal menu As MenuItem, ByVal bezeichnung As String, ByVal gewichtung As String, ByVal kategorie As String, Optional ByVal methode As String = Nothing, Optional ByVal maximum As String = Nothing) As List(Of String)
         Return Umgebung.Dialoge(DialogResult.OK, Sub() menu.PerformClick(),
                                 Function(dialog)
                                     Dim form As Lanroto.frmBeurteilung = TryCast(dialog, Lanroto.frmBeurteilung)
                                     If form Is Nothing Then Return False
-                                    form.txtBezeichnung.Text = bezeichnung
+                                    If bezeichnung IsNot Nothing Then form.txtBezeichnung.Text = bezeichnung
                                     form.txtGewichtung.Text = gewichtung
-                                    form.cboKategorie.Text = kategorie
+                                    If kategorie IsNot Nothing Then form.cboKategorie.Text = kategorie
                                     If methode IsNot Nothing Then
                                         form.radbKorrekturhilfe.PerformClick()
                                         form.cboKorrekturmethode.Text = methode
-                                        If maximum IsNot Nothing Then form.txtMaxPunkteFehler.Text = maximum
+                                        form.txtMaxPunkteFehler.Text = maximum
                                     End If
                                     form.cmdOK.PerformClick()
                                     Return True
                                 End Function)
     End Function
 
+    ' The rows of NotenDaten for a pupil of 5a in Deutsch (1 Bauer, 2 Fischer, 4 Klein, 6 Schulz).
+    Private Shared Function NotenDaten(ByVal schueler As Integer, Optional ByVal notenNr As Integer = -2) As DataRow()
+        Return Lanroto.modLehrerkalenderIni.dsLehrerkalender.Tables("NotenDaten").Select("schuelernummer = " & schueler & " AND Klasse = '5a' AND Fach = 'Deutsch'" & If(notenNr = -2, "", " AND NotenNr = " & notenNr))
+    End Function
+
+    Private Shared Function Beurteilungen(ByVal kuerzel As String) As DataRow()
+        Return Lanroto.modLehrerkalenderIni.dsLehrerkalender.Tables("Beurteilungen").Select("Klasse = '5a' AND Fach = 'Deutsch' AND Kuerzel = '" & kuerzel & "'")
+    End Function
+
+    Private Const Falsch As String = "Die Eingabe entspricht nicht der Notenkonvention."
+
     <Fact>
-    Public Sub Probe2()
+    Public Sub NoteWirdGeprueftUndGespeichert()
         Dim haupt As Lanroto.frmJahresplan = Noten()
-        Try
-            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrNotenliste
-            Rechtsklick(grid, Zeile(grid, "Bauer"), Spalte(grid, "KA2"))
-            Console.WriteLine(String.Join(";", Beurteilen(haupt, haupt.cmnuNotenMenuItemBeurteilung, "KA3", "100", "schriftlich", "Punkte", "40")))
-            Dim ka3 As Integer = Spalte(grid, "KA3")
-            Console.WriteLine("hdr " & CStr(grid(0, ka3 + 1)))
-            Console.WriteLine(String.Join(";", Eingeben(grid, Zeile(grid, "Bauer"), ka3 + 1, "30")))
-            Console.WriteLine("KA3 Bauer " & CStr(grid(Zeile(grid, "Bauer"), ka3)))
-            Console.WriteLine(String.Join(";", Eingeben(grid, Zeile(grid, "Fischer"), ka3 + 1, "50")))
-            Maus(grid, MouseButtons.Left, 0, ka3 + 1)
-            Dim schulz As Integer = Zeile(grid, "Schulz")
-            Lanroto.Schueler.Kopieren(grid, schulz, schulz)
-            Rechtsklick(grid, schulz, 1)
-            haupt.cmnuNotenMenuItemSchuelerLoeschen.PerformClick()
-            haupt.TabControlModule.SelectedTab = haupt.TabPageSchueler
-            haupt.TabControlModule.SelectedTab = haupt.TabPageNoten
-            Rechtsklick(grid, Zeile(grid, "Neumann"), 1)
-            haupt.cmnuNotenMenuItemSchuelerLoeschen.PerformClick()
-            Rechtsklick(grid, 5, 1)
-            Console.WriteLine(String.Join(";", Umgebung.Dialoge(DialogResult.OK, Sub() haupt.cmnuNotenMenuItemSchuelerEinfuegen.PerformClick())))
-            For Each r As DataRow In Lanroto.modLehrerkalenderIni.dsLehrerkalender.Tables("NotenDaten").Rows
-                If r.RowState <> DataRowState.Unchanged Then
-                    Dim v As DataRowVersion = If(r.RowState = DataRowState.Deleted, DataRowVersion.Original, DataRowVersion.Current)
-                    Console.WriteLine(r.RowState.ToString() & " " & CStr(r("schuelernummer", v)) & " " & CStr(r("NotenNr", v)) & " " & CStr(r("Fach", v)) & " " & CStr(r("Datum", v)) & " " & Convert.ToString(r("Note", v)))
-                End If
-            Next
-            Console.WriteLine(String.Join(";", Umgebung.Dialoge(DialogResult.OK, Sub() haupt.MenuItemSpeichern.PerformClick())))
-            Console.WriteLine("nach Speichern: " & NotenDaten(6).Length & " " & NotenDaten(1).Length)
-        Finally
-            haupt.Dispose()
-        End Try
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrNotenliste
+        Dim klein As Integer = Zeile(grid, "Klein"), ka1 As Integer = Spalte(grid, "KA1")
+        Assert.Empty(Eingeben(grid, klein, ka1, "2"))
+        Assert.Equal("2", CStr(Assert.Single(NotenDaten(4, 23))("Note")))
+        ' The half-year average follows: written 2 (60 %) and oral 1 (40 %).
+        Assert.Equal(1.6, CDbl(grid(klein, Spalte(grid, "1.HJ"))))
+        ' A 7 is refused with the message, and the grade before stays.
+        Assert.StartsWith(Falsch, Assert.Single(Eingeben(grid, klein, ka1, "7")))
+        Assert.Equal("2", CStr(grid(klein, ka1)))
+        Assert.Equal("2", CStr(Assert.Single(NotenDaten(4, 23))("Note")))
+        Umgebung.Dialoge(DialogResult.OK, Sub() haupt.MenuItemSpeichern.PerformClick())
+        Assert.Null(Lanroto.modLehrerkalenderIni.dsLehrerkalender.Tables("NotenDaten").GetChanges())
+        haupt.Dispose()
+    End Sub
+
+    ' On the scale 1 to 6 a tendency such as 2- is a grade, a 0 is none.
+    <Fact>
+    Public Sub NullIstKeineNote()
+        Dim haupt As Lanroto.frmJahresplan = Noten()
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrNotenliste
+        Dim klein As Integer = Zeile(grid, "Klein"), ka1 As Integer = Spalte(grid, "KA1")
+        Assert.StartsWith(Falsch, Assert.Single(Eingeben(grid, klein, ka1, "0")))
+        Assert.Empty(NotenDaten(4, 23).Where(Function(r) Not IsDBNull(r("Note"))))
+        Assert.Empty(Eingeben(grid, klein, ka1, "2-"))
+        Assert.Equal("2-", CStr(Assert.Single(NotenDaten(4, 23))("Note")))
+        haupt.Dispose()
     End Sub
 
     <Fact>
-    Public Sub Probe()
+    Public Sub HalbjahreUndZeugnisZeigenDieDurchschnitte()
         Dim haupt As Lanroto.frmJahresplan = Noten()
-        Try
-            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrNotenliste
-            Console.WriteLine(haupt.cbo2Klasse.Text & " " & haupt.cbo2Fach.Text & " " & Lanroto.modLehrerkalenderIni.datAktuellertag)
-            For r As Integer = 0 To grid.Rows.Count - 1
-                Dim s As String = ""
-                For c As Integer = 0 To 20
-                    s &= CStr(grid(r, c)) & "|"
-                Next
-                Console.WriteLine(s)
-            Next
-            Dim schulz As Integer = Zeile(grid, "Schulz")
-            Lanroto.Schueler.Kopieren(grid, schulz, schulz)
-            Rechtsklick(grid, schulz, 1)
-            Console.WriteLine("row/col " & grid.Row & " " & grid.Col)
-            Console.WriteLine(String.Join(";", Umgebung.Dialoge(DialogResult.OK, Sub() haupt.cmnuNotenMenuItemSchuelerLoeschen.PerformClick())))
-            Rechtsklick(grid, 5, 1)
-            Console.WriteLine(String.Join(";", Umgebung.Dialoge(DialogResult.OK, Sub() haupt.cmnuNotenMenuItemSchuelerEinfuegen.PerformClick())))
-            For Each r As DataRow In Lanroto.modLehrerkalenderIni.dsLehrerkalender.Tables("NotenDaten").Rows
-                If r.RowState <> DataRowState.Unchanged Then
-                    Dim v As DataRowVersion = If(r.RowState = DataRowState.Deleted, DataRowVersion.Original, DataRowVersion.Current)
-                    Console.WriteLine(r.RowState.ToString() & " " & CStr(r("schuelernummer", v)) & " " & CStr(r("NotenNr", v)) & " " & CStr(r("Fach", v)) & " " & CStr(r("Datum", v)))
-                End If
-            Next
-            Dim ada As Object = GetType(Lanroto.DBAccess).GetField("adoAdapterNotenDaten", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
-            Try
-                ada.SelectCommand.Connection.Open()
-                ada.Update(Lanroto.modLehrerkalenderIni.dsLehrerkalender, "NotenDaten")
-            Catch ex As Exception
-                Console.WriteLine("UPDATE: " & ex.ToString())
-            End Try
-        Finally
-            haupt.Dispose()
-        End Try
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrNotenliste
+        Dim bauer As Integer = Zeile(grid, "Bauer")
+        Assert.False(grid.Cols(Spalte(grid, "1.HJ")).Visible)
+        Knopf(haupt, haupt.ToolBarButton1Halbesjahr)
+        ' 1st half-year: KA1 3- (3.25, 60 %) and mdl1 1- (1.25, 40 %).
+        For Each kopf As String In {"ZZ", "1.HJ", "1.S", "1.M"}
+            Assert.True(grid.Cols(Spalte(grid, kopf)).Visible, kopf)
+        Next
+        Assert.Equal(2.45, CDbl(grid(bauer, Spalte(grid, "1.HJ"))))
+        Assert.Equal(2.0, CDbl(grid(bauer, Spalte(grid, "ZZ"))))
+        Knopf(haupt, haupt.ToolBarButton2Halbesjahr)
+        Assert.True(grid.Cols(Spalte(grid, "2.HJ")).Visible)
+        Assert.Equal(2.0, CDbl(grid(bauer, Spalte(grid, "2.HJ"))))
+        ' The report: written 3.25 and 2 half and half, oral 1.25; the year 2.07 rounds to 2.
+        Knopf(haupt, haupt.ToolBarButtonZeugnis)
+        Assert.True(grid.Cols(Spalte(grid, "JZ")).Visible)
+        Assert.Equal(2.62, CDbl(grid(bauer, Spalte(grid, "S"))))
+        Assert.Equal(2.07, CDbl(grid(bauer, Spalte(grid, "J"))))
+        Assert.Equal(2.0, CDbl(grid(bauer, Spalte(grid, "JZ"))))
+        Knopf(haupt, haupt.ToolBarButton1Halbesjahr)
+        Assert.False(grid.Cols(Spalte(grid, "1.HJ")).Visible)
+        Assert.True(grid.Cols(Spalte(grid, "ZZ")).Visible)
+        haupt.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub BeurteilungEinfuegenAendernLoeschen()
+        Dim haupt As Lanroto.frmJahresplan = Noten()
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrNotenliste
+        Dim bauer As Integer = Zeile(grid, "Bauer")
+        Maus(grid, MouseButtons.Right, bauer, Spalte(grid, "KA2"))
+        Beurteilen(haupt.cmnuNotenMenuItemBeurteilung, "Test1", "50", "mündlich")
+        Dim test1 As Integer = Spalte(grid, "Test1")
+        Assert.Equal("50%", CStr(grid(1, test1)))
+        Assert.Equal("muendlich", CStr(Assert.Single(Beurteilungen("Test1"))("Notenart")))
+        ' Oral: mdl1 1- (1.25, 100 %) and Test1 5 (50 %).
+        Assert.Empty(Eingeben(grid, bauer, test1, "5"))
+        Assert.Equal(2.5, CDbl(grid(bauer, Spalte(grid, "1.M"))))
+        Maus(grid, MouseButtons.Right, bauer, test1)
+        Beurteilen(haupt.cmnuNotenMenuItemAendern, Nothing, "150", Nothing)
+        Assert.Equal(150.0, CDbl(Assert.Single(Beurteilungen("Test1"))("Gewichtung")))
+        Assert.Equal(3.5, CDbl(grid(bauer, Spalte(grid, "1.M"))))
+        Maus(grid, MouseButtons.Right, bauer, test1)
+        haupt.cmnuNotenMenuItemLoeschen.PerformClick()
+        Assert.DoesNotContain("Test1", Enumerable.Range(0, grid.Cols.Count).Select(Function(c) CStr(grid(0, c))))
+        Assert.Empty(Beurteilungen("Test1"))
+        Assert.Equal(1.25, CDbl(grid(bauer, Spalte(grid, "1.M"))))
+        haupt.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub GewichtungAusserhalbVon1Bis200WirdAbgewiesen()
+        Dim haupt As Lanroto.frmJahresplan = Noten()
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrNotenliste
+        Maus(grid, MouseButtons.Right, Zeile(grid, "Bauer"), Spalte(grid, "KA2"))
+        Dim ok As Boolean = True
+        Dim texte As List(Of String) = Umgebung.Dialoge(DialogResult.OK, Sub() haupt.cmnuNotenMenuItemBeurteilung.PerformClick(),
+                                Function(dialog)
+                                    Dim form As Lanroto.frmBeurteilung = TryCast(dialog, Lanroto.frmBeurteilung)
+                                    If form Is Nothing Then Return False
+                                    form.txtGewichtung.Text = "300"
+                                    ok = form.cmdOK.Enabled
+                                    form.cmdAbbrechen.PerformClick()
+                                    Return True
+                                End Function)
+        Assert.Contains("Wählen Sie für die Gewichtung eine ganze Zahl zwischen 1 und 200", texte)
+        Assert.False(ok)
+        Assert.Equal(3, Lanroto.Noten.NextBeurteilungAnzahl("5a", "Deutsch") - 1)
+        haupt.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub KorrekturnotenNachPunkten()
+        Dim haupt As Lanroto.frmJahresplan = Noten()
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrNotenliste
+        Dim bauer As Integer = Zeile(grid, "Bauer")
+        Maus(grid, MouseButtons.Right, bauer, Spalte(grid, "KA2"))
+        Beurteilen(haupt.cmnuNotenMenuItemBeurteilung, "KA3", "100", "schriftlich", "Punkte", "40")
+        Dim ka3 As Integer = Spalte(grid, "KA3")
+        Assert.StartsWith("Punkte Max = 40", CStr(grid(0, ka3 + 1)))
+        ' Linear key on the scale 1 to 6: 6 - 5 * 30 / 40.
+        Assert.Empty(Eingeben(grid, bauer, ka3 + 1, "30"))
+        Assert.Equal(2.25, CDbl(grid(bauer, ka3)))
+        Assert.StartsWith(Falsch, Assert.Single(Eingeben(grid, Zeile(grid, "Fischer"), ka3 + 1, "50")))
+        ' A click on the column's header ends it: the others are to write it later.
+        Maus(grid, MouseButtons.Left, 0, ka3 + 1)
+        Assert.True(CBool(Assert.Single(NotenDaten(2, 26))("Nachschreiber")))
+        Maus(grid, MouseButtons.Right, bauer, ka3)
+        Assert.True(haupt.cmnuNotenMenuItemKorrekturNotenAendern.Enabled)
+        haupt.cmnuNotenMenuItemKorrekturNotenAendern.PerformClick()
+        Assert.Equal("30", CStr(grid(bauer, ka3 + 1)))
+        Assert.Empty(Eingeben(grid, bauer, ka3 + 1, "20"))
+        Assert.Equal(3.5, CDbl(grid(bauer, ka3)))
+        Dim note As DataRow = Assert.Single(NotenDaten(1, 26))
+        Assert.Equal({"3,5", "20"}, {CStr(note("Note")), CStr(note("Punkte"))})
+        ' Ending it again adds no second row for Fischer, so saving goes through.
+        Maus(grid, MouseButtons.Left, 0, ka3 + 1)
+        Assert.Single(NotenDaten(2, 26))
+        Umgebung.Dialoge(DialogResult.OK, Sub() haupt.MenuItemSpeichern.PerformClick())
+        Assert.Null(Lanroto.modLehrerkalenderIni.dsLehrerkalender.Tables("NotenDaten").GetChanges())
+        haupt.Dispose()
+    End Sub
+
+    ' The correction grade follows the class's grading scale (settings, tab Klasse): 0 to 15.
+    <Fact>
+    Public Sub KorrekturnoteImPunktesystem0Bis15()
+        Dim haupt As Lanroto.frmJahresplan = Noten()
+        Lanroto.modLehrerkalenderIni.dsLehrerkalender.Tables("Klasse").Select("klasse = '5a' AND jahr = '2003'")(0)("roberstufe") = "0-15"
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrNotenliste
+        Dim bauer As Integer = Zeile(grid, "Bauer")
+        Maus(grid, MouseButtons.Right, bauer, Spalte(grid, "KA2"))
+        Beurteilen(haupt.cmnuNotenMenuItemBeurteilung, "KA3", "100", "schriftlich", "Punkte", "40")
+        Dim ka3 As Integer = Spalte(grid, "KA3")
+        Assert.Empty(Eingeben(grid, bauer, ka3 + 1, "30"))
+        Assert.Equal(11.25, CDbl(grid(bauer, ka3)))
+        haupt.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub SchuelerLoeschenUndEinfuegen()
+        Dim haupt As Lanroto.frmJahresplan = Noten()
+        haupt.TabControlModule.SelectedTab = haupt.TabPageSchueler
+        haupt.flgrSchuelerliste.Select(Zeile(haupt.flgrSchuelerliste, "Schulz"), 1)
+        haupt.cmnuSchuelerItemKopieren.PerformClick()
+        haupt.TabControlModule.SelectedTab = haupt.TabPageNoten
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrNotenliste
+        Maus(grid, MouseButtons.Right, Zeile(grid, "Schulz"), 1)
+        Assert.False(haupt.cmnuNotenMenuItemBeurteilung.Enabled)
+        haupt.cmnuNotenMenuItemSchuelerLoeschen.PerformClick()
+        Assert.DoesNotContain("Schulz", Enumerable.Range(0, grid.Rows.Count).Select(Function(r) CStr(grid(r, 1))))
+        Assert.Empty(NotenDaten(6))
+        Maus(grid, MouseButtons.Right, Zeile(grid, "Bauer"), 1)
+        haupt.cmnuNotenMenuItemSchuelerEinfuegen.PerformClick()
+        Assert.Contains("Schulz", Enumerable.Range(0, grid.Rows.Count).Select(Function(r) CStr(grid(r, 1))))
+        Assert.Single(NotenDaten(6, 0))
+        haupt.Dispose()
     End Sub
 
 End Class

@@ -2,10 +2,11 @@
 ' and lesson contents, day info; through frmJahresplan's menus and buttons.
 Public Class SchulwocheTests
 
-    ' As the user pages the year plan to datum's school year (cboJahr) and clicks the day in it.
+    ' As the user pages the year plan to datum's school year (a right click on the year button
+    ' opens cboJahr) and clicks the day in it.
     Private Shared Sub Tag(ByVal haupt As Lanroto.frmJahresplan, ByVal datum As Date)
-        haupt.cboJahr.Items.Add(datum.AddMonths(-7).Year)
-        haupt.cboJahr.SelectedIndex = haupt.cboJahr.Items.Count - 1
+        GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(haupt.cmdJahrVor, {New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)})
+        haupt.cboJahr.SelectedItem = datum.AddMonths(-7).Year
         Dim plan As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrJahresplan
         Dim zeile As Integer = Enumerable.Range(1, 12).First(Function(r) CDate(plan(r, 39)).Month = datum.Month)
         plan.Select(zeile, Enumerable.Range(1, 38).First(Function(c) CStr(plan(zeile, c)) = CStr(datum.Day)))
@@ -70,6 +71,7 @@ Public Class SchulwocheTests
         Dim haupt As Lanroto.frmJahresplan = Umgebung.Beispiel()
         Woche(haupt, #8/18/2003#)
         Rechtsklick(haupt, 3, 1)
+        Assert.False(haupt.cmnuStundeItemKonferenz.Enabled)
         haupt.cmnuStundeItemStundeAendernEinzel.PerformClick()
         ' The cell's lines come back into the combo boxes.
         Assert.Equal({"Deutsch", "5a", "101"}, {haupt.cb1Fach.Text, haupt.cb1Klasse.Text, haupt.cb1Raum.Text})
@@ -79,6 +81,7 @@ Public Class SchulwocheTests
         Rechtsklick(haupt, 3, 1)
         haupt.cmnuStundeItemStundeKopieren.PerformClick()
         Rechtsklick(haupt, 7, 1)
+        Assert.True(haupt.cmnuStundeItemStundeEinfügenEinzel.Enabled)
         haupt.cmnuStundeItemStundeEinfügenEinzel.PerformClick()
         Dim kopie As DataRow = Assert.Single(Stunden(#8/18/2003#, 3))
         Assert.Equal({"Deutsch", "6b"}, {CStr(kopie("Fach")), CStr(kopie("Klasse"))})
@@ -123,7 +126,7 @@ Public Class SchulwocheTests
         Tag(haupt, #1/8/2004#)
         haupt.flgrSchultag.Select(3, Lanroto.Stunden.StundenReihe(2))
         Klicken(haupt.flgrSchultag)
-        haupt.cmdWocheweiterTag.PerformClick()
+        Assert.Empty(Umgebung.Dialoge(DialogResult.OK, Sub() haupt.cmdWocheweiterTag.PerformClick()))
         Assert.Equal(#1/9/2004#, CDate(haupt.flgrSchultag(3, 26)))
         Assert.StartsWith("Deutsch" & Environment.NewLine & "5a", CStr(haupt.flgrSchultag(haupt.flgrSchultag.Row, haupt.flgrSchultag.Col)))
         haupt.Dispose()
@@ -174,18 +177,23 @@ Public Class SchulwocheTests
     Public Sub TagesInfoZeigtNachschreiber()
         Dim haupt As Lanroto.frmJahresplan = Umgebung.Beispiel()
         Woche(haupt, #9/26/2003#)
-        Dim zahl As String = Nothing, name As String = Nothing
+        ' Birthdays of yesterday, today and tomorrow: Paul Klein was born on 9 May.
+        Lanroto.modLehrerkalenderIni.datHeute = #5/10/2004#
+        Dim zahl As String = Nothing, name As String = Nothing, geburtstag As String = Nothing
         Umgebung.Dialoge(DialogResult.OK,
             Sub() GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(haupt.ToolBarTop, {New ToolBarButtonClickEventArgs(haupt.ToolBarButtonTagesInfo)}),
             Function(dialog)
                 Dim info As Lanroto.frmTagesInfo = DirectCast(dialog, Lanroto.frmTagesInfo)
                 zahl = info.labNachschreiberZahl.Text
+                geburtstag = info.labGeburtstagZahl.Text & " " & CStr(info.flgrGeburtstag(1, 0))
                 name = CStr(info.flgrNachschreiber(1, 0)) & " " & CStr(info.flgrNachschreiber(1, 2)) & " " & CStr(info.flgrNachschreiber(1, 3))
                 info.flgrNachschreiber(1, 4) = False
                 info.butOK.PerformClick()
                 Return True
             End Function)
+        Lanroto.modLehrerkalenderIni.datHeute = Date.Today
         Assert.Equal("(1)", zahl)
+        Assert.Equal("(1) Klein", geburtstag)
         Assert.Equal("Klein 5a Deutsch", name)
         ' OK keeps the cleared tick.
         Assert.Empty(Lanroto.modLehrerkalenderIni.dsLehrerkalender.Tables("NotenDaten").Select("Nachschreiber = true"))

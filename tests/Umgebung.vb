@@ -45,6 +45,7 @@ Public Module Umgebung
             If klasse.TypeInitializer IsNot Nothing Then klasse.TypeInitializer.Invoke(Nothing, Nothing)
         Next
         Lanroto.modLehrerkalenderIni.boolTrzydziesciDni = False
+        Lanroto.modLehrerkalenderIni.datAktuellertag = Lanroto.modLehrerkalenderIni.datHeute
     End Sub
 
     Private Sub Kopieren(ByVal von As String, ByVal nach As String)

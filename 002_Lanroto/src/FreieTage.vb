@@ -524,7 +524,7 @@ Public Class FreieTage
         e = (m + 2 * b + 4 * c + 6 * d) Mod 7
 
         ' For the listed years e is raised by 7, which moves the computed Sunday one week later.
-        If Jahr = 1957 Or Jahr = 1970 Or Jahr = 1974 Or Jahr = 1977 Or Jahr = 1994 Or Jahr = 1997 Or Jahr = 2001 Then
+        If Jahr = 1957 Or Jahr = 1970 Or Jahr = 1974 Or Jahr = 1977 Or Jahr = 1994 Or Jahr = 1997 Or Jahr = 2001 Or Jahr = 2021 Or Jahr = 2025 Or Jahr = 2045 Then
             e = e + 7
         End If
         ' The result is 22 March plus d + e days. Example for 2004: a = 9, k = 20, h = 23, d = 14,

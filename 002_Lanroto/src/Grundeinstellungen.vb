@@ -555,6 +555,9 @@ Public Class Grundeinstellungen
         Update(flgrRaum, cmdNeuRaum, cmdLoeschenRaum, cmdAendernRaum)
         Update(flgrAufsichtsbereich, cmdNeuAufsichtsbereich, cmdLoeschenAufsichtsbereich, cmdAendernAufsichtsbereich)
         Update(flgrAllgemein, cmdNeuAllgemein, cmdLoeschenAllgemein, cmdAendernAllgemein)
+        ' Written now: a further OK in the same visit must not write the logged changes again.
+        alstGrundeinstellungenChange.Clear()
+        alstGrundeinstellungenChangeItem.Clear()
 
         ' Update Inbi
         Verwaltung.GrundEinstellungenSpeichern()

@@ -1092,7 +1092,7 @@ Public Class Noten
             flgrNotenliste(flgrNotenliste.Row, flgrNotenliste.Col) = LastNoteBefore()
             Message.Noten.Eingabe()
 
-        ElseIf Not IsGymOberstufe(cbo2KlasseText) And (CInt(flgrNotenliste.Item(flgrNotenliste.Row, flgrNotenliste.Col)) < -6 And CInt(flgrNotenliste.Item(flgrNotenliste.Row, flgrNotenliste.Col)) > -1 And CInt(flgrNotenliste.Item(flgrNotenliste.Row, flgrNotenliste.Col)) < 1 Or CInt(flgrNotenliste.Item(flgrNotenliste.Row, flgrNotenliste.Col)) > 6) Then '5 Und 6 sind für die CH 
+        ElseIf Not IsGymOberstufe(cbo2KlasseText) And (CInt(flgrNotenliste.Item(flgrNotenliste.Row, flgrNotenliste.Col)) < -6 Or CInt(flgrNotenliste.Item(flgrNotenliste.Row, flgrNotenliste.Col)) > -1 And CInt(flgrNotenliste.Item(flgrNotenliste.Row, flgrNotenliste.Col)) < 1 Or CInt(flgrNotenliste.Item(flgrNotenliste.Row, flgrNotenliste.Col)) > 6) Then '5 Und 6 sind für die CH 
             flgrNotenliste.Item(flgrNotenliste.Row, flgrNotenliste.Col) = LastNoteBefore()
             Message.Noten.Eingabe()
 
@@ -1345,12 +1345,14 @@ Public Class Noten
         j = flgrNotenliste(3, flgrNotenliste.Col - 1)
 
         ' The cells of the current column are tested, while the NotenNr comes from the column to
-        ' its left. Each student with an empty cell gets a row flagged Nachschreiber, dated today
-        ' and without a Note. The loop stops at the first row without a student number.
+        ' its left. Each student with an empty cell and no row for this NotenNr yet (an earlier
+        ' end of the column made one) gets a row flagged Nachschreiber, dated today and without a
+        ' Note. The loop stops at the first row without a student number.
         For i = 4 To flgrNotenliste.Rows.Count - 1
             If CStr(flgrNotenliste(i, flgrNotenliste.Col)) = vbNullString Then
                 intSchulernummer = Stammdaten.Schuelernummer(flgrNotenliste, i)
                 If intSchulernummer <= 0 Then Exit For
+                If dsLehrerkalender.Tables("NotenDaten").Select("schuelernummer = " & intSchulernummer & " AND NotenNr = " & j & " AND Klasse = '" & cbo2Klasse.Text & "' AND Fach = '" & cbo2Fach.Text & "'").Length > 0 Then Continue For
                 dtrNew = dsLehrerkalender.Tables("NotenDaten").NewRow
                 dtrNew("schuelernummer") = intSchulernummer
                 dtrNew("Fach") = cbo2Fach.Text

@@ -14,6 +14,8 @@ Public Class Notiz
 		flgrNotiz.Rows(0).Height = 19
 		For intRow = 1 To flgrNotiz.Rows.Count - 1
 			flgrNotiz.Rows(intRow).Height = 16
+			' The year plan's holiday list hides rows of this shared grid; the text rows show again.
+			flgrNotiz.Rows(intRow).Visible = True
 		Next
 		'Sichbarkeit wenn zu wenig Text passt, Bezeichnung übernehmen aus dem Notizfenster beim Erstellen!
 		If FlexGrid.Name.ToLower = "flgrJahresplan".ToLower Then
@@ -136,7 +138,7 @@ Public Class Notiz
 			Return Nothing
 		ElseIf flgrNotizliste.Rows.Count <= 1 Then
 			Return Nothing
-		ElseIf flgrNotizliste.Row >= flgrNotizliste.Rows.Count - 1 Then
+		ElseIf flgrNotizliste.Row > flgrNotizliste.Rows.Count - 1 Then
 			Return Nothing
 		ElseIf flgrNotizliste.Row <= 0 Then
 			Return Nothing
@@ -213,9 +215,10 @@ Public Class Notiz
 						End If
 					Next
 				Else
-					' A note of 43 characters or fewer fits in row 1.
+					' A note of 43 characters or fewer fits in row 1; the rows it was joined from are emptied.
 					intNameArray = 1
 					flgrNotiz.Item(intNameArray, 0) = strNotiz
+					flgrNotiz.Clear(ClearFlags.Content, 2, 0, flgrNotiz.Rows.Count - 1, 0)
 				End If
 			Else
 				' With row 1 empty only the current cell is cut to 43 characters.

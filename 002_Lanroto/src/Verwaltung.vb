@@ -705,6 +705,7 @@ Public Class Verwaltung
         System.IO.File.Copy(strBenutzerPfad & "\Lanroto04.wlnk", strBenutzerPfad & "\Lanroto04.tlnk", True)
         System.IO.File.Copy(strBenutzerPfad & "\Lanroto07.wlnk", strBenutzerPfad & "\Lanroto07.tlnk", True)
 
+        dsLehrerkalender.Clear()
         AdoAdapterFill()
 
         FreieTage.lesen()

@@ -715,6 +715,7 @@ Partial Public Class adoLanroto
             Me.columnNameErzBerech2 = New DataColumn("NameErzBerech2", GetType(String), Nothing, MappingType.Element)
             Me.Columns.Add(Me.columnNameErzBerech2)
             Me.columnschuelernummer.AutoIncrement = True
+            Me.columnschuelernummer.AutoIncrementSeed = 1
             Me.PrimaryKey = New DataColumn() {Me.columnName, Me.columnschuelernummer}
         End Sub
 

@@ -250,7 +250,8 @@ Partial Public Class frmJahresplan
         ' This includes a new last row that is still being typed in.
         If flgrSchuelerliste.Row = intSchuelerRowAendern Then
             flgrSchuelerliste.AllowEditing = True
-        ElseIf (flgrSchuelerliste.Rows.Count - 1) = intSchuelerRowAendern Then
+        ElseIf (flgrSchuelerliste.Rows.Count - 1) = intSchuelerRowAendern AndAlso CStr(flgrSchuelerliste(intSchuelerRowAendern, 3)) = Nothing Then
+            ' Only the row that Schüler neu added has no pupil number yet; a changed last pupil is saved below.
             ' False is stored as 0, which marks that no row is being edited. The test further down
             ' treats any non-zero value as an edit in progress.
             intSchuelerRowAendern = False

@@ -208,7 +208,8 @@ Namespace Global.C1.Win.C1FlexGrid
         Public Sub SetData(ByVal row As Integer, ByVal col As Integer, ByVal value As Object)
             CheckCell(row, col)
             Dim ok As Boolean
-            Dim v As Object = Coerce(value, _cols(col).DataType, ok)
+            ' fixed cells (headers) hold any value; the column's DataType applies to the scrollable cells
+            Dim v As Object = If(row < _rows.Fixed OrElse col < _cols.Fixed, value, Coerce(value, _cols(col).DataType, ok))
             _rows(row).SetCell(col, If(ok, v, value))
             Invalidate()
         End Sub

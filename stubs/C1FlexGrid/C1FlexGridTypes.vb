@@ -441,7 +441,8 @@ Namespace Global.C1.Win.C1FlexGrid
             Return s
         End Function
 
-        ''' <summary>Removes the added styles; the built-in ones stay.</summary>
+        ''' <summary>Removes the added styles, also from the rows, columns and cells they are
+        ''' assigned to; the built-in ones stay.</summary>
         Public Sub Clear()
             Dim added As New List(Of String)
             For Each n As String In _styles.Keys
@@ -450,7 +451,18 @@ Namespace Global.C1.Win.C1FlexGrid
             For Each n As String In added
                 _styles.Remove(n)
             Next
-            If _grid IsNot Nothing Then _grid.Invalidate()
+            If _grid Is Nothing Then Return
+            Dim stay As New HashSet(Of CellStyle)(_styles.Values)
+            For Each r As Row In _grid.Rows.Items
+                If r.Style IsNot Nothing AndAlso Not stay.Contains(r.Style) Then r.Style = Nothing
+                For c As Integer = 0 To r.CellStyles.Count - 1
+                    If r.CellStyles(c) IsNot Nothing AndAlso Not stay.Contains(r.CellStyles(c)) Then r.CellStyles(c) = Nothing
+                Next
+            Next
+            For Each c As Column In _grid.Cols.Items
+                If c.Style IsNot Nothing AndAlso Not stay.Contains(c.Style) Then c.Style = Nothing
+            Next
+            _grid.Invalidate()
         End Sub
 
         Public ReadOnly Property Normal() As CellStyle
@@ -732,19 +744,27 @@ Namespace Global.C1.Win.C1FlexGrid
 
         Private Sub OnPrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs)
             Dim g As Graphics = e.Graphics
-            Dim area As Rectangle = e.MarginBounds
+            If Not PrintDocument.PrintController.IsPreview Then
+                ' 1/100 inch as points: Mono's printer graphics misplaces text in its Display unit.
+                g.PageUnit = GraphicsUnit.Point
+                g.ScaleTransform(0.72F, 0.72F)
+            End If
+            ' the page from its settings: Mono's PageBounds and MarginBounds are wrong in landscape
+            Dim ps As PageSettings = e.PageSettings
+            Dim pw As Integer = If(ps.Landscape, ps.PaperSize.Height, ps.PaperSize.Width)
+            Dim ph As Integer = If(ps.Landscape, ps.PaperSize.Width, ps.PaperSize.Height)
+            Dim area As New Rectangle(ps.Margins.Left, ps.Margins.Top, pw - ps.Margins.Left - ps.Margins.Right, ph - ps.Margins.Top - ps.Margins.Bottom)
             Dim y As Single = area.Top
             _page += 1
             Dim sf As New StringFormat(StringFormatFlags.NoWrap)
+            ' header and footer in the top and bottom margins, to the page's right edge; the grid
+            ' fills the margin bounds
+            Dim breite As Single = pw - area.Left
             If Not String.IsNullOrEmpty(Header) Then
-                Dim hf As Font = If(HeaderFont, _grid.Font)
-                g.DrawString(Header, hf, Brushes.Black, New RectangleF(area.Left, y, e.PageBounds.Width - area.Left, e.PageBounds.Height), sf)
-                y += g.MeasureString(Header, hf).Height
+                g.DrawString(Header, If(HeaderFont, _grid.Font), Brushes.Black, New RectangleF(area.Left, 0, breite, area.Top), sf)
             End If
             Dim ff As Font = If(FooterFont, _grid.Font)
-            Dim footerHeight As Single = 0
-            If Not String.IsNullOrEmpty(Footer) Then footerHeight = g.MeasureString(Footer, ff).Height
-            Dim bottom As Single = area.Bottom - footerHeight
+            Dim bottom As Single = area.Bottom
 
             ' columns: widths, scaled to fit the page width when wider
             Dim total As Integer = 0
@@ -770,7 +790,7 @@ Namespace Global.C1.Win.C1FlexGrid
             End While
             g.Restore(state)
             If Not String.IsNullOrEmpty(Footer) Then
-                g.DrawString(Footer, ff, Brushes.Black, New RectangleF(area.Left, bottom, e.PageBounds.Width - area.Left, footerHeight + 1), sf)
+                g.DrawString(Footer, ff, Brushes.Black, New RectangleF(area.Left, bottom, breite, ps.Margins.Bottom), sf)
             End If
             e.HasMorePages = _nextRow < _grid.Rows.Count
         End Sub

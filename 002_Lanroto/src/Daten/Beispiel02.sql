@@ -69,7 +69,17 @@ INSERT INTO SchuelerDaten (schuelernummer, m_w, Strasse, PLZ, Wohnort, Telefon, 
     (3, 'w', 'Kastanienallee 7', '10435', 'Berlin', '030 5550103', 'Claudia', 'Frau', NULL),
     (4, 'm', 'Birkenstraße 21', '10559', 'Berlin', '030 5550104', 'Thomas', 'Herr', NULL),
     (5, 'w', 'Eichendorffstraße 5', '10115', 'Berlin', '030 5550105', 'Sabine', 'Frau', NULL),
-    (6, 'm', 'Fliederweg 9', '12043', 'Berlin', '030 5550106', 'Andrea', 'Frau', NULL);
+    (6, 'm', 'Fliederweg 9', '12043', 'Berlin', '030 5550106', 'Andrea', 'Frau', NULL),
+    (7, 'm', NULL, NULL, NULL, NULL, NULL, NULL, NULL),
+    (8, 'w', NULL, NULL, NULL, NULL, NULL, NULL, NULL),
+    (9, 'm', NULL, NULL, NULL, NULL, NULL, NULL, NULL),
+    (10, 'w', NULL, NULL, NULL, NULL, NULL, NULL, NULL),
+    (11, 'm', NULL, NULL, NULL, NULL, NULL, NULL, NULL),
+    (12, 'w', NULL, NULL, NULL, NULL, NULL, NULL, NULL),
+    (13, 'm', NULL, NULL, NULL, NULL, NULL, NULL, NULL),
+    (14, 'w', NULL, NULL, NULL, NULL, NULL, NULL, NULL),
+    (15, 'm', NULL, NULL, NULL, NULL, NULL, NULL, NULL),
+    (16, 'w', NULL, NULL, NULL, NULL, NULL, NULL, NULL);
 
 INSERT INTO AnwesenheitsDaten (Datum, Stunde, schuelernummer, Klasse, Fach, Fehlt, Entschuldigt, FehltVon, FehltBis, Bemerkung) VALUES
     ('2003-09-22', 1, 2, '5a', 'Deutsch', 1, 1, NULL, NULL, 'krank, Attest liegt vor'),
