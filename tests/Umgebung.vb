@@ -141,7 +141,14 @@ Public Module Umgebung
         Dim texte As List(Of String) = Dialoge(DialogResult.OK, Sub() anmeldung.Show(), ersterBenutzer)
         anmeldung.txtBenutzer.Text = benutzer
         anmeldung.txtPasswort.Text = kennwort
-        texte.AddRange(Dialoge(DialogResult.OK, Sub() anmeldung.cmdOK.PerformClick()))
+        ' The day overview is closed with OK and then disposed, as its window is no longer needed.
+        Dim tagesInfo As Form = Nothing
+        texte.AddRange(Dialoge(DialogResult.OK, Sub() anmeldung.cmdOK.PerformClick(),
+                               Function(dialog)
+                                   If TypeOf dialog Is Lanroto.frmTagesInfo Then tagesInfo = dialog
+                                   Return False
+                               End Function))
+        If tagesInfo IsNot Nothing Then tagesInfo.Dispose()
         If meldungen IsNot Nothing Then meldungen.AddRange(texte)
         Dim haupt As Lanroto.frmJahresplan = Application.OpenForms.OfType(Of Lanroto.frmJahresplan)().Except(vorher).LastOrDefault()
         If Not anmeldung.IsDisposed Then anmeldung.Dispose()
