@@ -37,8 +37,6 @@ Public Class JahresplanTests
 
     <Fact>
     Public Sub JahresplanZeigtSchuljahrBlaettertUndWaehltTag()
-        ' The program starts on today (earlier tests in this runner have moved the current day).
-        Lanroto.modLehrerkalenderIni.datAktuellertag = Lanroto.modLehrerkalenderIni.datHeute
         Dim haupt As Lanroto.frmJahresplan = Umgebung.Beispiel()
         Dim plan As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrJahresplan
         ' Today's school year, today framed: cell (0,0) keeps today's column and row - 1. In the
