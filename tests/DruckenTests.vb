@@ -16,16 +16,10 @@ Public Class DruckenTests
         Assert.True(False, "kein neues PDF in ~/PDF")
     End Sub
 
-    ' As the user pages the year plan to the school year that begins in jahr.
-    Private Shared Sub Schuljahr(ByVal haupt As Lanroto.frmJahresplan, ByVal jahr As Integer)
-        haupt.cboJahr.Items.Add(jahr)
-        haupt.cboJahr.SelectedIndex = haupt.cboJahr.Items.Count - 1
-    End Sub
-
     <Fact>
     Public Sub SeitenansichtDrucktDenJahresplan()
         Dim haupt As Lanroto.frmJahresplan = Umgebung.Beispiel()
-        Schuljahr(haupt, 2003)
+        Umgebung.Schuljahr(haupt, 2003)
         Dim vorher As Integer = Pdfs()
         ' the print dialog is closed with OK
         Assert.Single(Umgebung.Dialoge(DialogResult.OK, Sub() haupt.MenuItemSeitenansicht.PerformClick()))
@@ -39,7 +33,7 @@ Public Class DruckenTests
     Public Sub NotenlisteHatEineZeileJeSchuelerUndWirdGedruckt()
         Dim haupt As Lanroto.frmJahresplan = Umgebung.Beispiel()
         ' the school day shows the first lesson of the year: Deutsch in 5a
-        Schuljahr(haupt, 2003)
+        Umgebung.Schuljahr(haupt, 2003)
         Dim vorher As Integer = Pdfs()
         Dim zeilen() As String = Nothing
         Umgebung.Dialoge(DialogResult.OK, Sub() haupt.MenuItemNotenliste.PerformClick(),

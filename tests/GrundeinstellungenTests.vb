@@ -13,14 +13,9 @@ Public Class GrundeinstellungenTests
         knopf.PerformClick()
         Dim editor As TextBox = grid.Controls.OfType(Of TextBox)().Single()
         editor.Text = name
-        Ereignis(editor, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Umgebung.Ereignis(editor, "OnKeyDown", New KeyEventArgs(Keys.Enter))
         grid.Row = 1
-        Ereignis(grid, "OnClick", EventArgs.Empty)
-    End Sub
-
-    ''' <summary>Raises a control's event as the user's key, click or leaving does.</summary>
-    Private Shared Sub Ereignis(ByVal ctl As Control, ByVal methode As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(methode, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ctl, New Object() {e})
+        Umgebung.Ereignis(grid, "OnClick", EventArgs.Empty)
     End Sub
 
     ''' <summary>Übernehmen, then OK; returns the messages (OK asks for a new start).</summary>
@@ -30,12 +25,6 @@ Public Class GrundeinstellungenTests
                                                      ok.PerformClick()
                                                  End Sub)
     End Function
-
-    ''' <summary>Pages the year plan to the school year that begins in the given year (cboJahr).</summary>
-    Private Shared Sub Blaettern(ByVal haupt As Lanroto.frmJahresplan, ByVal jahr As String)
-        haupt.cboJahr.Items.Add(jahr)
-        haupt.cboJahr.SelectedItem = jahr
-    End Sub
 
     Private Shared Function Namen(ByVal tabelle As String, ByVal feld As String) As String()
         Return Lanroto.modLehrerkalenderIni.dsLehrerkalender.Tables(tabelle).Select("", feld).Select(Function(r) CStr(r(feld))).ToArray()
@@ -81,7 +70,7 @@ Public Class GrundeinstellungenTests
     <Fact>
     Public Sub BeispielRaumLoeschenUndAufsichtAbbrechen()
         Dim haupt As Lanroto.frmJahresplan = Umgebung.Beispiel()
-        Blaettern(haupt, "2003")
+        Umgebung.Schuljahr(haupt, 2003)
         haupt.flgrJahresplan.Select(3, 10)
         Oeffnen(haupt, haupt.TabPageRaum)
         haupt.flgrRaum.Row = 3
@@ -123,7 +112,7 @@ Public Class GrundeinstellungenTests
         haupt.cmdAendernAllgemein.PerformClick()
         haupt.cboBundeslandGEin.SelectedItem = "Bayern"
         haupt.txtErstesHalbJahrEnde.Text = halbjahr.ToString("d")
-        Ereignis(haupt.txtErstesHalbJahrEnde, "OnLeave", EventArgs.Empty)
+        Umgebung.Ereignis(haupt.txtErstesHalbJahrEnde, "OnLeave", EventArgs.Empty)
         Speichern(haupt.cmdUebernehmenAllgemein, haupt.cmdOKAllgemein)
         Assert.Equal("Bayern", Lanroto.Bundesland.NameAktuell)
         Assert.Equal("Bayern", haupt.StatusBarPanelRight.Text)
@@ -145,7 +134,7 @@ Public Class GrundeinstellungenTests
         haupt.cmdAendernAllgemein.PerformClick()
         For Each falsch As String In {"31.02." & beginn.Year + 1, New Date(beginn.Year, 12, 1).ToString("d")}
             haupt.txtErstesHalbJahrEnde.Text = falsch
-            Dim meldung As String = Umgebung.Dialoge(DialogResult.OK, Sub() Ereignis(haupt.txtErstesHalbJahrEnde, "OnLeave", EventArgs.Empty)).Single()
+            Dim meldung As String = Umgebung.Dialoge(DialogResult.OK, Sub() Umgebung.Ereignis(haupt.txtErstesHalbJahrEnde, "OnLeave", EventArgs.Empty)).Single()
             Assert.Equal(vorher, haupt.txtErstesHalbJahrEnde.Text)
             Assert.Contains(If(falsch.StartsWith("31.02."), "Datumformat", "Datum des Halbjahres"), meldung)
         Next
@@ -164,7 +153,7 @@ Public Class GrundeinstellungenTests
         haupt.flgrKlasse(1, 0) = "Q1"
         haupt.flgrKlasse(1, 1) = "0-15"
         haupt.flgrKlasse.Row = 1
-        Ereignis(haupt.flgrKlasse, "OnClick", EventArgs.Empty)
+        Umgebung.Ereignis(haupt.flgrKlasse, "OnClick", EventArgs.Empty)
         haupt.TabControlGrundeinstellungen.SelectedTab = haupt.TabPagePunktenschlüssel
         Speichern(haupt.cmdUebernehmenPunktenschluessel, haupt.cmdOKPunktenschluessel)
         Assert.True(Lanroto.Noten.IsGymOberstufe("Q1"))
@@ -178,8 +167,8 @@ Public Class GrundeinstellungenTests
         schema("Ferienfarbe") = Drawing.ColorTranslator.ToOle(Drawing.Color.Blue)
         Lanroto.SchemaDarstellung.lesen()
         ' The plan takes its styles anew when the school year changes.
-        Blaettern(haupt, "2002")
-        Blaettern(haupt, "2003")
+        Umgebung.Schuljahr(haupt, 2002)
+        Umgebung.Schuljahr(haupt, 2003)
         ' A weekday in the summer holidays of the first month (August 2003).
         Dim plan As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrJahresplan
         Dim spalte As Integer = Enumerable.Range(1, 37).First(Function(c) IsNumeric(plan(1, c)) AndAlso

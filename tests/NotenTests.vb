@@ -22,11 +22,6 @@ Public Class NotenTests
         Return Enumerable.Range(0, grid.Cols.Count).First(Function(c) CStr(grid(0, c)) = kopf)
     End Function
 
-    ' What a control's protected event method raises (the user's key, click or mouse button).
-    Private Shared Sub Ereignis(ByVal ctl As Control, ByVal methode As String, ByVal e As EventArgs)
-        ctl.GetType().GetMethod(methode, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(ctl, {e})
-    End Sub
-
     ' A click on the cell, the text typed into its editor and Enter; returns the messages shown.
     Private Shared Function Eingeben(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal zeile As Integer, ByVal spalte As Integer, ByVal text As String) As List(Of String)
         Return Umgebung.Dialoge(DialogResult.OK, Sub()
@@ -34,8 +29,8 @@ Public Class NotenTests
                                                      grid.StartEditing(zeile, spalte)
                                                      Dim editor As TextBox = grid.Controls.OfType(Of TextBox)().Single()
                                                      editor.Text = text
-                                                     Ereignis(editor, "OnKeyDown", New KeyEventArgs(Keys.Enter))
-                                                     Ereignis(grid, "OnClick", EventArgs.Empty)
+                                                     Umgebung.Ereignis(editor, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                                                     Umgebung.Ereignis(grid, "OnClick", EventArgs.Empty)
                                                  End Sub)
     End Function
 
@@ -45,13 +40,13 @@ Public Class NotenTests
         Dim x As Integer = grid.Cols(spalte).Width \ 2, y As Integer = grid.Rows(zeile).Height \ 2
         For c As Integer = 0 To spalte - 1 : x += If(grid.Cols(c).Visible, grid.Cols(c).Width, 0) : Next
         For r As Integer = 0 To zeile - 1 : y += If(grid.Rows(r).Visible, grid.Rows(r).Height, 0) : Next
-        Ereignis(grid, "OnMouseDown", New MouseEventArgs(taste, 1, x, y, 0))
+        Umgebung.Ereignis(grid, "OnMouseDown", New MouseEventArgs(taste, 1, x, y, 0))
     End Sub
 
     ' A click on a toggle button of the grades' toolbar.
     Private Shared Sub Knopf(ByVal haupt As Lanroto.frmJahresplan, ByVal knopf As ToolBarButton)
         knopf.Pushed = Not knopf.Pushed
-        Ereignis(haupt.ToolBarTopNoten, "OnButtonClick", New ToolBarButtonClickEventArgs(knopf))
+        Umgebung.Ereignis(haupt.ToolBarTopNoten, "OnButtonClick", New ToolBarButtonClickEventArgs(knopf))
     End Sub
 
     ' The menu entry, with frmBeurteilung filled as a user does: bezeichnung and kategorie when

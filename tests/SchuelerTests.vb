@@ -13,19 +13,14 @@ Public Class SchuelerTests
         Return haupt
     End Function
 
-    ' What a control's protected event method raises (the user's click, key or leaving it).
-    Private Shared Sub Ereignis(ByVal ctl As Control, ByVal methode As String, ByVal e As EventArgs)
-        ctl.GetType().GetMethod(methode, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(ctl, {e})
-    End Sub
-
     ' A mouse button pressed and released on a cell (a left one is a click); returns the messages.
     Private Shared Function Klick(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal zeile As Integer, ByVal spalte As Integer, Optional ByVal taste As MouseButtons = MouseButtons.Left) As List(Of String)
         Dim x As Integer = grid.Cols(spalte).Width \ 2, y As Integer = grid.Rows(zeile).Height \ 2
         For c As Integer = 0 To spalte - 1 : x += If(grid.Cols(c).Visible, grid.Cols(c).Width, 0) : Next
         For r As Integer = 0 To zeile - 1 : y += If(grid.Rows(r).Visible, grid.Rows(r).Height, 0) : Next
         Return Umgebung.Dialoge(DialogResult.OK, Sub()
-                                                     Ereignis(grid, "OnMouseDown", New MouseEventArgs(taste, 1, x, y, 0))
-                                                     If taste = MouseButtons.Left Then Ereignis(grid, "OnClick", EventArgs.Empty)
+                                                     Umgebung.Ereignis(grid, "OnMouseDown", New MouseEventArgs(taste, 1, x, y, 0))
+                                                     If taste = MouseButtons.Left Then Umgebung.Ereignis(grid, "OnClick", EventArgs.Empty)
                                                  End Sub)
     End Function
 
@@ -36,7 +31,7 @@ Public Class SchuelerTests
                                                      grid.StartEditing(zeile, spalte)
                                                      Dim editor As TextBox = grid.Controls.OfType(Of TextBox)().Single()
                                                      editor.Text = text
-                                                     Ereignis(editor, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                                                     Umgebung.Ereignis(editor, "OnKeyDown", New KeyEventArgs(Keys.Enter))
                                                  End Sub)
     End Function
 
@@ -62,7 +57,7 @@ Public Class SchuelerTests
 
     Private Shared Sub Klasse(ByVal haupt As Lanroto.frmJahresplan, ByVal name As String)
         haupt.cbo2Klasse.SelectedItem = name
-        Ereignis(haupt.cbo2Klasse, "OnSelectionChangeCommitted", EventArgs.Empty)
+        Umgebung.Ereignis(haupt.cbo2Klasse, "OnSelectionChangeCommitted", EventArgs.Empty)
     End Sub
 
     <Fact>
@@ -221,7 +216,7 @@ Public Class SchuelerTests
             Klick(liste, Zeile(liste, "Schulz"), 5)
             Eingeben(liste, Zeile(liste, "Schulz"), 8, "krank")
             Dim texte As List(Of String) = Eingeben(liste, Zeile(liste, "Schulz"), 6, "gestern")
-            texte.AddRange(Umgebung.Dialoge(DialogResult.OK, Sub() Ereignis(liste, "OnKeyDown", New KeyEventArgs(Keys.Right))))
+            texte.AddRange(Umgebung.Dialoge(DialogResult.OK, Sub() Umgebung.Ereignis(liste, "OnKeyDown", New KeyEventArgs(Keys.Right))))
             Assert.Contains(texte, Function(t) t.Contains("Datumformat"))
             Klick(woche, Lanroto.Stunden.StundenReihe(1), DayOfWeek.Tuesday)
             Assert.Equal("6b", Lanroto.modLehrerkalenderIni.strKlasseAktuelleStunde)

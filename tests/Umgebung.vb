@@ -19,6 +19,13 @@ Public Module Umgebung
     ''' running program (tests/run starts the runner as Programm/Lanroto.exe); the working folder
     ''' points at it, and no user is signed in.</summary>
     Public Function Neu() As String
+        ' The windows an earlier test left open go now, and their finalizers run here rather than
+        ' when the test domain is unloaded (Mono gives that only a short time).
+        For Each fenster As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            fenster.Dispose()
+        Next
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         Dim ziel As String = IO.Path.GetDirectoryName(Application.ExecutablePath)
         If IO.Directory.Exists(IO.Path.Combine(ziel, "Daten")) Then IO.Directory.Delete(IO.Path.Combine(ziel, "Daten"), True)
         Kopieren(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Daten"), IO.Path.Combine(ziel, "Daten"))
@@ -154,6 +161,18 @@ Public Module Umgebung
         If Not anmeldung.IsDisposed Then anmeldung.Dispose()
         Return haupt
     End Function
+
+    ''' <summary>Raises a control's event as the user's key, click, mouse button or leaving does
+    ''' (the control's protected On... method for those event arguments).</summary>
+    Public Sub Ereignis(ByVal ctl As Control, ByVal methode As String, ByVal e As EventArgs)
+        ctl.GetType().GetMethod(methode, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(ctl, {e})
+    End Sub
+
+    ''' <summary>As the user pages the year plan to the school year that begins in jahr (cboJahr).</summary>
+    Public Sub Schuljahr(ByVal haupt As Lanroto.frmJahresplan, ByVal jahr As Integer)
+        haupt.cboJahr.Items.Add(jahr)
+        haupt.cboJahr.SelectedIndex = haupt.cboJahr.Items.Count - 1
+    End Sub
 
     ''' <summary>A fresh install, signed in as the example user Beispiel/beispiel.</summary>
     Public Function Beispiel() As Lanroto.frmJahresplan

@@ -10,12 +10,6 @@ Public Class VerwaltungTests
         Return Tabelle("FreieTage").Select("Datum=#" & tag.ToString("MM\/dd\/yyyy") & "#")
     End Function
 
-    ' As the user pages the year plan to the school year that begins in jahr.
-    Private Shared Sub Schuljahr(ByVal haupt As Lanroto.frmJahresplan, ByVal jahr As Integer)
-        haupt.cboJahr.Items.Add(jahr)
-        haupt.cboJahr.SelectedIndex = haupt.cboJahr.Items.Count - 1
-    End Sub
-
     <Fact>
     Public Sub WiederherstellenBringtDieArchiviertenDatenZurueck()
         Dim haupt As Lanroto.frmJahresplan = Umgebung.NeuerBenutzer()
@@ -45,7 +39,7 @@ Public Class VerwaltungTests
         haupt.flgrJahresplan.Select(1, 20)
         Umgebung.Dialoge(DialogResult.OK, Sub()
                                               haupt.cmnuFreieTageItemKrankheit.PerformClick()
-                                              Schuljahr(haupt, 2003)
+                                              Umgebung.Schuljahr(haupt, 2003)
                                               haupt.MenuItemSchuljahrLoeschen.PerformClick()
                                               haupt.MenuItemSpeichern.PerformClick()
                                           End Sub)
@@ -59,7 +53,7 @@ Public Class VerwaltungTests
     <Fact>
     Public Sub SchuljahrLoeschenLoeschtNurDiesesSchuljahr()
         Dim haupt As Lanroto.frmJahresplan = Umgebung.Beispiel()
-        Schuljahr(haupt, 2003)
+        Umgebung.Schuljahr(haupt, 2003)
         Assert.NotEmpty(Tabelle("Klasse").Select("jahr = 2003"))
         Umgebung.Dialoge(DialogResult.OK, Sub()
                                               haupt.MenuItemSchuljahrLoeschen.PerformClick()
