@@ -25,23 +25,10 @@ Public Class NotenTests
     ' A click on the cell, the text typed into its editor and Enter; returns the messages shown.
     Private Shared Function Eingeben(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal zeile As Integer, ByVal spalte As Integer, ByVal text As String) As List(Of String)
         Return Umgebung.Dialoge(DialogResult.OK, Sub()
-                                                     grid.Select(zeile, spalte)
-                                                     grid.StartEditing(zeile, spalte)
-                                                     Dim editor As TextBox = grid.Controls.OfType(Of TextBox)().Single()
-                                                     editor.Text = text
-                                                     Umgebung.Ereignis(editor, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                                                     Umgebung.Eingeben(grid, zeile, spalte, text)
                                                      Umgebung.Ereignis(grid, "OnClick", EventArgs.Empty)
                                                  End Sub)
     End Function
-
-    ' A mouse button pressed on a cell: the right one sets up the context menu, the left one on a
-    ' header cell selects its column.
-    Private Shared Sub Maus(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal taste As MouseButtons, ByVal zeile As Integer, ByVal spalte As Integer)
-        Dim x As Integer = grid.Cols(spalte).Width \ 2, y As Integer = grid.Rows(zeile).Height \ 2
-        For c As Integer = 0 To spalte - 1 : x += If(grid.Cols(c).Visible, grid.Cols(c).Width, 0) : Next
-        For r As Integer = 0 To zeile - 1 : y += If(grid.Rows(r).Visible, grid.Rows(r).Height, 0) : Next
-        Umgebung.Ereignis(grid, "OnMouseDown", New MouseEventArgs(taste, 1, x, y, 0))
-    End Sub
 
     ' A click on a toggle button of the grades' toolbar.
     Private Shared Sub Knopf(ByVal haupt As Lanroto.frmJahresplan, ByVal knopf As ToolBarButton)
@@ -144,7 +131,7 @@ Public Class NotenTests
         Dim haupt As Lanroto.frmJahresplan = Noten()
         Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrNotenliste
         Dim bauer As Integer = Zeile(grid, "Bauer")
-        Maus(grid, MouseButtons.Right, bauer, Spalte(grid, "KA2"))
+        Umgebung.Maus(grid, MouseButtons.Right, bauer, Spalte(grid, "KA2"))
         Beurteilen(haupt.cmnuNotenMenuItemBeurteilung, "Test1", "50", "mündlich")
         Dim test1 As Integer = Spalte(grid, "Test1")
         Assert.Equal("50%", CStr(grid(1, test1)))
@@ -152,11 +139,11 @@ Public Class NotenTests
         ' Oral: mdl1 1- (1.25, 100 %) and Test1 5 (50 %).
         Assert.Empty(Eingeben(grid, bauer, test1, "5"))
         Assert.Equal(2.5, CDbl(grid(bauer, Spalte(grid, "1.M"))))
-        Maus(grid, MouseButtons.Right, bauer, test1)
+        Umgebung.Maus(grid, MouseButtons.Right, bauer, test1)
         Beurteilen(haupt.cmnuNotenMenuItemAendern, Nothing, "150", Nothing)
         Assert.Equal(150.0, CDbl(Assert.Single(Beurteilungen("Test1"))("Gewichtung")))
         Assert.Equal(3.5, CDbl(grid(bauer, Spalte(grid, "1.M"))))
-        Maus(grid, MouseButtons.Right, bauer, test1)
+        Umgebung.Maus(grid, MouseButtons.Right, bauer, test1)
         haupt.cmnuNotenMenuItemLoeschen.PerformClick()
         Assert.DoesNotContain("Test1", Enumerable.Range(0, grid.Cols.Count).Select(Function(c) CStr(grid(0, c))))
         Assert.Empty(Beurteilungen("Test1"))
@@ -168,7 +155,7 @@ Public Class NotenTests
     Public Sub GewichtungAusserhalbVon1Bis200WirdAbgewiesen()
         Dim haupt As Lanroto.frmJahresplan = Noten()
         Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrNotenliste
-        Maus(grid, MouseButtons.Right, Zeile(grid, "Bauer"), Spalte(grid, "KA2"))
+        Umgebung.Maus(grid, MouseButtons.Right, Zeile(grid, "Bauer"), Spalte(grid, "KA2"))
         Dim ok As Boolean = True
         Dim texte As List(Of String) = Umgebung.Dialoge(DialogResult.OK, Sub() haupt.cmnuNotenMenuItemBeurteilung.PerformClick(),
                                 Function(dialog)
@@ -190,7 +177,7 @@ Public Class NotenTests
         Dim haupt As Lanroto.frmJahresplan = Noten()
         Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrNotenliste
         Dim bauer As Integer = Zeile(grid, "Bauer")
-        Maus(grid, MouseButtons.Right, bauer, Spalte(grid, "KA2"))
+        Umgebung.Maus(grid, MouseButtons.Right, bauer, Spalte(grid, "KA2"))
         Beurteilen(haupt.cmnuNotenMenuItemBeurteilung, "KA3", "100", "schriftlich", "Punkte", "40")
         Dim ka3 As Integer = Spalte(grid, "KA3")
         Assert.StartsWith("Punkte Max = 40", CStr(grid(0, ka3 + 1)))
@@ -199,9 +186,9 @@ Public Class NotenTests
         Assert.Equal(2.25, CDbl(grid(bauer, ka3)))
         Assert.StartsWith(Falsch, Assert.Single(Eingeben(grid, Zeile(grid, "Fischer"), ka3 + 1, "50")))
         ' A click on the column's header ends it: the others are to write it later.
-        Maus(grid, MouseButtons.Left, 0, ka3 + 1)
+        Umgebung.Maus(grid, MouseButtons.Left, 0, ka3 + 1)
         Assert.True(CBool(Assert.Single(NotenDaten(2, 26))("Nachschreiber")))
-        Maus(grid, MouseButtons.Right, bauer, ka3)
+        Umgebung.Maus(grid, MouseButtons.Right, bauer, ka3)
         Assert.True(haupt.cmnuNotenMenuItemKorrekturNotenAendern.Enabled)
         haupt.cmnuNotenMenuItemKorrekturNotenAendern.PerformClick()
         Assert.Equal("30", CStr(grid(bauer, ka3 + 1)))
@@ -210,7 +197,7 @@ Public Class NotenTests
         Dim note As DataRow = Assert.Single(NotenDaten(1, 26))
         Assert.Equal({"3,5", "20"}, {CStr(note("Note")), CStr(note("Punkte"))})
         ' Ending it again adds no second row for Fischer, so saving goes through.
-        Maus(grid, MouseButtons.Left, 0, ka3 + 1)
+        Umgebung.Maus(grid, MouseButtons.Left, 0, ka3 + 1)
         Assert.Single(NotenDaten(2, 26))
         Umgebung.Dialoge(DialogResult.OK, Sub() haupt.MenuItemSpeichern.PerformClick())
         Assert.Null(Lanroto.modLehrerkalenderIni.dsLehrerkalender.Tables("NotenDaten").GetChanges())
@@ -224,7 +211,7 @@ Public Class NotenTests
         Lanroto.modLehrerkalenderIni.dsLehrerkalender.Tables("Klasse").Select("klasse = '5a' AND jahr = '2003'")(0)("roberstufe") = "0-15"
         Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrNotenliste
         Dim bauer As Integer = Zeile(grid, "Bauer")
-        Maus(grid, MouseButtons.Right, bauer, Spalte(grid, "KA2"))
+        Umgebung.Maus(grid, MouseButtons.Right, bauer, Spalte(grid, "KA2"))
         Beurteilen(haupt.cmnuNotenMenuItemBeurteilung, "KA3", "100", "schriftlich", "Punkte", "40")
         Dim ka3 As Integer = Spalte(grid, "KA3")
         Assert.Empty(Eingeben(grid, bauer, ka3 + 1, "30"))
@@ -240,12 +227,12 @@ Public Class NotenTests
         haupt.cmnuSchuelerItemKopieren.PerformClick()
         haupt.TabControlModule.SelectedTab = haupt.TabPageNoten
         Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrNotenliste
-        Maus(grid, MouseButtons.Right, Zeile(grid, "Schulz"), 1)
+        Umgebung.Maus(grid, MouseButtons.Right, Zeile(grid, "Schulz"), 1)
         Assert.False(haupt.cmnuNotenMenuItemBeurteilung.Enabled)
         haupt.cmnuNotenMenuItemSchuelerLoeschen.PerformClick()
         Assert.DoesNotContain("Schulz", Enumerable.Range(0, grid.Rows.Count).Select(Function(r) CStr(grid(r, 1))))
         Assert.Empty(NotenDaten(6))
-        Maus(grid, MouseButtons.Right, Zeile(grid, "Bauer"), 1)
+        Umgebung.Maus(grid, MouseButtons.Right, Zeile(grid, "Bauer"), 1)
         haupt.cmnuNotenMenuItemSchuelerEinfuegen.PerformClick()
         Assert.Contains("Schulz", Enumerable.Range(0, grid.Rows.Count).Select(Function(r) CStr(grid(r, 1))))
         Assert.Single(NotenDaten(6, 0))

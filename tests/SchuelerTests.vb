@@ -15,24 +15,15 @@ Public Class SchuelerTests
 
     ' A mouse button pressed and released on a cell (a left one is a click); returns the messages.
     Private Shared Function Klick(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal zeile As Integer, ByVal spalte As Integer, Optional ByVal taste As MouseButtons = MouseButtons.Left) As List(Of String)
-        Dim x As Integer = grid.Cols(spalte).Width \ 2, y As Integer = grid.Rows(zeile).Height \ 2
-        For c As Integer = 0 To spalte - 1 : x += If(grid.Cols(c).Visible, grid.Cols(c).Width, 0) : Next
-        For r As Integer = 0 To zeile - 1 : y += If(grid.Rows(r).Visible, grid.Rows(r).Height, 0) : Next
         Return Umgebung.Dialoge(DialogResult.OK, Sub()
-                                                     Umgebung.Ereignis(grid, "OnMouseDown", New MouseEventArgs(taste, 1, x, y, 0))
+                                                     Umgebung.Maus(grid, taste, zeile, spalte)
                                                      If taste = MouseButtons.Left Then Umgebung.Ereignis(grid, "OnClick", EventArgs.Empty)
                                                  End Sub)
     End Function
 
     ' The text typed into the cell's editor and Enter; returns the messages shown.
     Private Shared Function Eingeben(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal zeile As Integer, ByVal spalte As Integer, ByVal text As String) As List(Of String)
-        Return Umgebung.Dialoge(DialogResult.OK, Sub()
-                                                     grid.Select(zeile, spalte)
-                                                     grid.StartEditing(zeile, spalte)
-                                                     Dim editor As TextBox = grid.Controls.OfType(Of TextBox)().Single()
-                                                     editor.Text = text
-                                                     Umgebung.Ereignis(editor, "OnKeyDown", New KeyEventArgs(Keys.Enter))
-                                                 End Sub)
+        Return Umgebung.Dialoge(DialogResult.OK, Sub() Umgebung.Eingeben(grid, zeile, spalte, text))
     End Function
 
     ' A menu item of the student list's context menu, right-clicked on the row.

@@ -168,6 +168,23 @@ Public Module Umgebung
         ctl.GetType().GetMethod(methode, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(ctl, {e})
     End Sub
 
+    ''' <summary>The user's mouse button pressed on the middle of a grid cell.</summary>
+    Public Sub Maus(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal taste As MouseButtons, ByVal zeile As Integer, ByVal spalte As Integer)
+        Dim x As Integer = grid.Cols(spalte).Width \ 2, y As Integer = grid.Rows(zeile).Height \ 2
+        For c As Integer = 0 To spalte - 1 : x += If(grid.Cols(c).Visible, grid.Cols(c).Width, 0) : Next
+        For r As Integer = 0 To zeile - 1 : y += If(grid.Rows(r).Visible, grid.Rows(r).Height, 0) : Next
+        Ereignis(grid, "OnMouseDown", New MouseEventArgs(taste, 1, x, y, 0))
+    End Sub
+
+    ''' <summary>The text typed into the cell's editor, then Enter.</summary>
+    Public Sub Eingeben(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal zeile As Integer, ByVal spalte As Integer, ByVal text As String)
+        grid.Select(zeile, spalte)
+        grid.StartEditing(zeile, spalte)
+        Dim editor As TextBox = grid.Controls.OfType(Of TextBox)().Single()
+        editor.Text = text
+        Ereignis(editor, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+    End Sub
+
     ''' <summary>As the user pages the year plan to the school year that begins in jahr (cboJahr).</summary>
     Public Sub Schuljahr(ByVal haupt As Lanroto.frmJahresplan, ByVal jahr As Integer)
         haupt.cboJahr.Items.Add(jahr)
