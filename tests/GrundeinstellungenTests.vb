@@ -103,6 +103,8 @@ Public Class GrundeinstellungenTests
         haupt.Dispose()
     End Sub
 
+    ''' <summary>The date is left before the state changes: the hidden grid that holds both had an
+    ''' editor open with the old date, and moving its cursor wrote that back.</summary>
     <Fact>
     Public Sub BundeslandUndHalbjahrEndeWerdenGespeichert()
         Dim haupt As Lanroto.frmJahresplan = Umgebung.NeuerBenutzer()
@@ -110,9 +112,9 @@ Public Class GrundeinstellungenTests
         Dim ende As Date = Lanroto.Schuljahr.Ende(Lanroto.modLehrerkalenderIni.datAktuellertag)
         Dim halbjahr As New Date(ende.Year, 1, 29)
         haupt.cmdAendernAllgemein.PerformClick()
-        haupt.cboBundeslandGEin.SelectedItem = "Bayern"
         haupt.txtErstesHalbJahrEnde.Text = halbjahr.ToString("d")
         Umgebung.Ereignis(haupt.txtErstesHalbJahrEnde, "OnLeave", EventArgs.Empty)
+        haupt.cboBundeslandGEin.SelectedItem = "Bayern"
         Speichern(haupt.cmdUebernehmenAllgemein, haupt.cmdOKAllgemein)
         Assert.Equal("Bayern", Lanroto.Bundesland.NameAktuell)
         Assert.Equal("Bayern", haupt.StatusBarPanelRight.Text)

@@ -19,13 +19,9 @@ Public Module Umgebung
     ''' running program (tests/run starts the runner as Programm/Lanroto.exe); the working folder
     ''' points at it, and no user is signed in.</summary>
     Public Function Neu() As String
-        ' The windows an earlier test left open go now, and their finalizers run here rather than
-        ' when the test domain is unloaded (Mono gives that only a short time).
-        For Each fenster As Form In Application.OpenForms.Cast(Of Form).ToArray()
-            fenster.Dispose()
-        Next
-        GC.Collect()
-        GC.WaitForPendingFinalizers()
+        If Not aufraeumenAmEnde Then AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() Aufraeumen()
+        aufraeumenAmEnde = True
+        Aufraeumen()
         Dim ziel As String = IO.Path.GetDirectoryName(Application.ExecutablePath)
         If IO.Directory.Exists(IO.Path.Combine(ziel, "Daten")) Then IO.Directory.Delete(IO.Path.Combine(ziel, "Daten"), True)
         Kopieren(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Daten"), IO.Path.Combine(ziel, "Daten"))
@@ -34,6 +30,22 @@ Public Module Umgebung
         Neustart()
         Return ziel
     End Function
+
+    ''' <summary>The dialogs that Dialoge closed.</summary>
+    Private ReadOnly geschlosseneDialoge As New List(Of Form)
+    Private aufraeumenAmEnde As Boolean
+
+    ''' <summary>The windows and dialogs an earlier test left go before each fresh start and before the
+    ''' test domain is unloaded, and their finalizers run here: Mono finalizes an undisposed dialog
+    ''' there after its owner's font, which fails and stops the unloading (and the results).</summary>
+    Private Sub Aufraeumen()
+        For Each fenster As Form In Application.OpenForms.Cast(Of Form).Concat(geschlosseneDialoge).ToArray()
+            fenster.Dispose()
+        Next
+        geschlosseneDialoge.Clear()
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+    End Sub
 
     ''' <summary>A new start of the program on the same data: its shared state as at its start.
     ''' The Windows folder that the trial check reads (SystemRoot) is a fresh one, so the check
@@ -82,6 +94,7 @@ Public Module Umgebung
         AddHandler uhr.Tick, Sub()
                                  For Each dialog As Form In Application.OpenForms.Cast(Of Form).ToArray()
                                      If dialog.Modal AndAlso dialog.Visible AndAlso dialog.DialogResult = DialogResult.None AndAlso gesehen.Add(dialog) Then
+                                         geschlosseneDialoge.Add(dialog)
                                          Dim meldung As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
                                          texte.Add(If(meldung Is Nothing, dialog.Text, CStr(meldung.GetValue(dialog))))
                                          If bedienen Is Nothing Then
@@ -168,12 +181,12 @@ Public Module Umgebung
         ctl.GetType().GetMethod(methode, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(ctl, {e})
     End Sub
 
-    ''' <summary>The user's mouse button pressed on the middle of a grid cell.</summary>
+    ''' <summary>The user's mouse button pressed on the middle of a grid cell, scrolled into view first.</summary>
     Public Sub Maus(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal taste As MouseButtons, ByVal zeile As Integer, ByVal spalte As Integer)
-        Dim x As Integer = grid.Cols(spalte).Width \ 2, y As Integer = grid.Rows(zeile).Height \ 2
-        For c As Integer = 0 To spalte - 1 : x += If(grid.Cols(c).Visible, grid.Cols(c).Width, 0) : Next
-        For r As Integer = 0 To zeile - 1 : y += If(grid.Rows(r).Visible, grid.Rows(r).Height, 0) : Next
-        Ereignis(grid, "OnMouseDown", New MouseEventArgs(taste, 1, x, y, 0))
+        Dim intern As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+        grid.GetType().GetMethod("ShowCell", intern).Invoke(grid, {zeile, spalte})
+        Dim zelle As Drawing.Rectangle = CType(grid.GetType().GetMethod("CellBounds", intern).Invoke(grid, {zeile, spalte}), Drawing.Rectangle)
+        Ereignis(grid, "OnMouseDown", New MouseEventArgs(taste, 1, zelle.X + zelle.Width \ 2, zelle.Y + zelle.Height \ 2, 0))
     End Sub
 
     ''' <summary>The text typed into the cell's editor, then Enter.</summary>

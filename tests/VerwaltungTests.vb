@@ -104,6 +104,18 @@ Public Class VerwaltungTests
         Next
         Assert.Equal({"Müller", "Özdemir", "Schmidt"}, namen)
         Assert.Equal(#3/12/1993#, Tabelle("Schueler").Select("Name = 'Müller'").Single()("Gebdat"))
+        ' Saved with the toolbar (the data set is not read again), then one of them deleted from
+        ' Import: he stands in Pool, also after saving and a new start.
+        Umgebung.Ereignis(haupt.ToolBarTop, "OnButtonClick", New ToolBarButtonClickEventArgs(haupt.ToolBarButtonSpeichern))
+        For Each taste As MouseButtons In {MouseButtons.Left, MouseButtons.Right}
+            Umgebung.Maus(haupt.flgrSchuelerliste, taste, Lanroto.Schueler.intSchuelerTopRow + 2, 1)
+        Next
+        Umgebung.Dialoge(DialogResult.OK, Sub() haupt.cmnuSchuelerItemLoeschen.PerformClick())
+        Umgebung.Dialoge(DialogResult.OK, Sub() haupt.MenuItemSpeichern.PerformClick())
+        haupt.Dispose()
+        haupt = Umgebung.Anmelden("Lehrer", "lehrer")
+        Dim schmidt As Integer = CInt(Tabelle("Schueler").Select("Name = 'Schmidt'").Single()("schuelernummer"))
+        Assert.Equal("Pool", Tabelle("NotenDaten").Select("schuelernummer = " & schmidt).Single()("Klasse"))
         haupt.Dispose()
     End Sub
 

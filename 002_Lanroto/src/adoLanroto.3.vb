@@ -562,7 +562,9 @@ Partial Public Class adoLanroto
             Me.Columns.Add("schuelernummer", GetType(Short))
             Me.Columns.Add("NotenNr", GetType(Integer))
             Me.Columns.Add("Note", GetType(String))
-            Me.Columns.Add("Nachschreiber", GetType(Boolean))
+            ' A Yes/No field is never Null in the database (the adapters' WHERE compares it with =), so
+            ' a new row starts as the False that the database stores.
+            Me.Columns.Add("Nachschreiber", GetType(Boolean)).DefaultValue = False
             Me.Columns.Add("letztesZeugnis", GetType(String))
             Me.Columns.Add("Klasse", GetType(String))
             Me.Columns.Add("Fach", GetType(String))

@@ -998,12 +998,13 @@ Namespace Global.C1.Win.C1FlexGrid
         End Sub
 
         ''' <summary>Moves the cursor to the cell and opens its editor, also where AllowEditing is off (the user's own
-        ''' keys and clicks ask CanEdit first); False when the cursor cannot reach the cell.</summary>
+        ''' keys and clicks ask CanEdit first); False when the cursor cannot reach the cell or the grid is not
+        ''' shown (a hidden grid shows no editor).</summary>
         Public Function StartEditing(ByVal row As Integer, ByVal col As Integer) As Boolean
             FinishEditing(True)
             If row <> _row OrElse col <> _col Then [Select](row, col)
             If row <> _row OrElse col <> _col Then Return False
-            If _cols(col).DataType Is GetType(Boolean) Then Return False
+            If _cols(col).DataType Is GetType(Boolean) OrElse Not Visible Then Return False
             Dim e As New RowColEventArgs(row, col)
             RaiseEvent BeforeEdit(Me, e)
             If e.Cancel OrElse row <> _row OrElse col <> _col Then Return False
