@@ -201,8 +201,11 @@ Public Class SchuelerTests
             Dim woche As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrStundenplan, liste As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrAnwesenheitsliste
             Dim deutsch As Integer = Lanroto.Stunden.StundenReihe(1), montag As Integer = DayOfWeek.Monday
             Klick(woche, deutsch, montag)
-            ' Klein misses the lesson unexcused, Schulz excused with a note; a date the code refuses.
+            ' Klein and Neumann miss the lesson unexcused (Klein with a note), Schulz excused with a
+            ' note; a date the code refuses.
             Klick(liste, Zeile(liste, "Klein"), 4)
+            Klick(liste, Zeile(liste, "Neumann"), 4)
+            Eingeben(liste, Zeile(liste, "Klein"), 8, "spät")
             Klick(liste, Zeile(liste, "Schulz"), 4)
             Klick(liste, Zeile(liste, "Schulz"), 5)
             Eingeben(liste, Zeile(liste, "Schulz"), 8, "krank")
@@ -214,6 +217,9 @@ Public Class SchuelerTests
             Klick(woche, deutsch, montag)
             Assert.Equal({True, False, True, True}, {CBool(liste(Zeile(liste, "Klein"), 4)), CBool(liste(Zeile(liste, "Klein"), 5)), CBool(liste(Zeile(liste, "Schulz"), 4)), CBool(liste(Zeile(liste, "Schulz"), 5))})
             Assert.Equal("krank", CStr(liste(Zeile(liste, "Schulz"), 8)))
+            ' Neighbours with the same box keep boxes of their own, and Klein's note is not Neumann's.
+            Assert.Equal(Zeile(liste, "Neumann"), liste.MergedRange(Zeile(liste, "Neumann"), 4).r1)
+            Assert.Null(liste(Zeile(liste, "Neumann"), 8))
             ' The summary for the print list counts each pupil's missed lessons of the class;
             ' Fischer's one of the example data is excused.
             Umgebung.Dialoge(DialogResult.Cancel, Sub() haupt.MenuItemAnwesenheitsliste.PerformClick())

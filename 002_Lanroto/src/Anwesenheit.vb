@@ -154,12 +154,14 @@ Public Class Anwesenheit
 
     ''' <summary>
     ''' Returns True only for exactly one record matching student, class, subject, date and lesson.
-    ''' The ByRef values are set only in that case, apart from the two dates, which start as " ".
+    ''' The ByRef values are set only in that case, apart from the two dates, which start as " ", and
+    ''' the note, which starts empty.
     ''' </summary>
     Public Shared Function SchuelerFehltLesen(ByVal flgrAnwesenheitsliste As C1.Win.C1FlexGrid.C1FlexGrid, ByVal flgrStundenplan As C1.Win.C1FlexGrid.C1FlexGrid, ByVal intSchuelernummer As Integer, ByRef boolFehlt As Boolean, ByRef boolEntschuldigt As Boolean, ByRef strFehltVon As String, ByRef strFehltBis As String, ByRef strBemerkung As String) As Boolean
         'prüfen, ob Schüler im Fehlt Datensatz vorhanden ist
         strFehltVon = " "
         strFehltBis = " "
+        strBemerkung = Nothing
         Dim strFilter As String
         ' The date comes from cell (0,0) of the timetable grid. SchuelerFehltSchreiben uses
         ' datAktuellertag instead, so both must name the same day or a saved record is not found

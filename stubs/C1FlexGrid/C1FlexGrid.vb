@@ -615,7 +615,8 @@ Namespace Global.C1.Win.C1FlexGrid
 #Region "Merging"
         Private Function MergesCol(ByVal row As Integer, ByVal col As Integer) As Boolean
             If _allowMerging = AllowMergingEnum.None OrElse Not _cols(col).AllowMerging Then Return False
-            If _allowMerging = AllowMergingEnum.FixedOnly Then Return row < _rows.Fixed
+            ' Spill merges no equal data cells (it lets long text run into empty neighbours).
+            If _allowMerging = AllowMergingEnum.FixedOnly OrElse _allowMerging = AllowMergingEnum.Spill Then Return row < _rows.Fixed
             Return True
         End Function
 
