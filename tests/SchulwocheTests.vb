@@ -86,9 +86,12 @@ Public Class SchulwocheTests
         Dim kopie As DataRow = Assert.Single(Stunden(#8/18/2003#, 3))
         Assert.Equal({"Deutsch", "6b"}, {CStr(kopie("Fach")), CStr(kopie("Klasse"))})
         Assert.StartsWith("Deutsch" & Environment.NewLine & "6b", CStr(haupt.flgrStundenplan(7, 1)))
+        ' Saved with the toolbar (the data set is not read again); the deletion is saved too.
+        Umgebung.Ereignis(haupt.ToolBarTop, "OnButtonClick", New ToolBarButtonClickEventArgs(haupt.ToolBarButtonSpeichern))
         Rechtsklick(haupt, 7, 1)
         Dim texte As List(Of String) = Umgebung.Dialoge(DialogResult.Yes, Sub() haupt.cmnuStundeItemStundeLoeschenEinzel.PerformClick())
         Assert.Equal({"Wollen Sie diese Stunde wirklich löschen?"}, texte)
+        haupt.MenuItemSpeichern.PerformClick()
         Assert.Empty(Stunden(#8/18/2003#, 3))
         Assert.Null(haupt.flgrStundenplan(7, 1))
         haupt.Dispose()

@@ -977,6 +977,7 @@ Partial Public Class adoLanroto
             Me.columnKlasse = New DataColumn("Klasse", GetType(String), Nothing, MappingType.Element)
             Me.Columns.Add(Me.columnKlasse)
             Me.columnNotiz = New DataColumn("Notiz", GetType(Boolean), Nothing, MappingType.Element)
+            Me.columnNotiz.DefaultValue = False ' as NotenDaten.Nachschreiber
             Me.Columns.Add(Me.columnNotiz)
             Me.columnPlan = New DataColumn("Plan", GetType(String), Nothing, MappingType.Element)
             Me.Columns.Add(Me.columnPlan)
