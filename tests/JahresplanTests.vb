@@ -5,7 +5,7 @@ Public Class JahresplanTests
     ' As the user pages to the school year that begins in jahr: a right click on the year button
     ' opens cboJahr, then the year is chosen there.
     Private Shared Sub Blaettern(ByVal haupt As Lanroto.frmJahresplan, ByVal jahr As Integer)
-        GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(haupt.cmdJahrVor, {New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)})
+        Umgebung.Ereignis(haupt.cmdJahrVor, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
         haupt.cboJahr.SelectedItem = jahr
     End Sub
 
@@ -32,7 +32,7 @@ Public Class JahresplanTests
     ' The user's click on the toggle button Ferien und Feiertage.
     Private Shared Sub Kalender(ByVal haupt As Lanroto.frmJahresplan)
         haupt.ToolBarButtonKalender.Pushed = Not haupt.ToolBarButtonKalender.Pushed
-        GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(haupt.ToolBarTopKalender, {New ToolBarButtonClickEventArgs(haupt.ToolBarButtonKalender)})
+        Umgebung.Ereignis(haupt.ToolBarTopKalender, "OnButtonClick", New ToolBarButtonClickEventArgs(haupt.ToolBarButtonKalender))
     End Sub
 
     <Fact>

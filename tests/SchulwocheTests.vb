@@ -5,7 +5,7 @@ Public Class SchulwocheTests
     ' As the user pages the year plan to datum's school year (a right click on the year button
     ' opens cboJahr) and clicks the day in it.
     Private Shared Sub Tag(ByVal haupt As Lanroto.frmJahresplan, ByVal datum As Date)
-        GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(haupt.cmdJahrVor, {New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)})
+        Umgebung.Ereignis(haupt.cmdJahrVor, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
         haupt.cboJahr.SelectedItem = datum.AddMonths(-7).Year
         Dim plan As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrJahresplan
         Dim zeile As Integer = Enumerable.Range(1, 12).First(Function(r) CDate(plan(r, 39)).Month = datum.Month)
@@ -20,27 +20,13 @@ Public Class SchulwocheTests
 
     ' The user's right click on a cell of the week grid (a first click closes open combo boxes).
     Private Shared Sub Rechtsklick(ByVal haupt As Lanroto.frmJahresplan, ByVal zeile As Integer, ByVal spalte As Integer)
-        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrStundenplan
-        Dim x As Integer = grid.Cols(spalte).Width \ 2, y As Integer = grid.Rows(zeile).Height \ 2
-        For c As Integer = 0 To spalte - 1 : x += grid.Cols(c).Width : Next
-        For r As Integer = 0 To zeile - 1 : y += grid.Rows(r).Height : Next
-        Dim mausGedrueckt As MethodInfo = GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic)
-        If haupt.cb1Fach.Visible OrElse haupt.cb1AufsichtRaum.Visible Then mausGedrueckt.Invoke(grid, {New MouseEventArgs(MouseButtons.Right, 1, x, y, 0)})
-        mausGedrueckt.Invoke(grid, {New MouseEventArgs(MouseButtons.Right, 1, x, y, 0)})
+        If haupt.cb1Fach.Visible OrElse haupt.cb1AufsichtRaum.Visible Then Umgebung.Maus(haupt.flgrStundenplan, MouseButtons.Right, zeile, spalte)
+        Umgebung.Maus(haupt.flgrStundenplan, MouseButtons.Right, zeile, spalte)
     End Sub
 
     Private Shared Function Stunden(ByVal datum As Date, ByVal stunde As Integer) As DataRow()
         Return Lanroto.modLehrerkalenderIni.dsLehrerkalender.Tables("Stunden").Select("Datum = #" & datum.ToString("M\/d\/yyyy") & "# AND Stunde = " & stunde)
     End Function
-
-    ' What the user's click on a control raises.
-    Private Shared Sub Klicken(ByVal steuerelement As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(steuerelement, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Sub Verlassen(ByVal steuerelement As Control)
-        GetType(Control).GetMethod("OnLeave", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(steuerelement, {EventArgs.Empty})
-    End Sub
 
     <Fact>
     Public Sub WoechentlicheStundeStehtAnJedemSchultagOhneFerien()
@@ -103,7 +89,7 @@ Public Class SchulwocheTests
         Woche(haupt, #8/18/2003#)
         Rechtsklick(haupt, 7, 1)
         haupt.cmnuStundeItemStunde.PerformClick()
-        Dim texte As List(Of String) = Umgebung.Dialoge(DialogResult.OK, Sub() Klicken(haupt.cb1Farbe))
+        Dim texte As List(Of String) = Umgebung.Dialoge(DialogResult.OK, Sub() Umgebung.Ereignis(haupt.cb1Farbe, "OnClick", EventArgs.Empty))
         Assert.Equal({"Sie müssen vorher mindestens Klasse und Fach auswählen!"}, texte)
         Assert.Empty(Stunden(#8/18/2003#, 3))
         haupt.Dispose()
@@ -128,7 +114,7 @@ Public Class SchulwocheTests
         Dim haupt As Lanroto.frmJahresplan = Umgebung.Beispiel()
         Tag(haupt, #1/8/2004#)
         haupt.flgrSchultag.Select(3, Lanroto.Stunden.StundenReihe(2))
-        Klicken(haupt.flgrSchultag)
+        Umgebung.Ereignis(haupt.flgrSchultag, "OnClick", EventArgs.Empty)
         Assert.Empty(Umgebung.Dialoge(DialogResult.OK, Sub() haupt.cmdWocheweiterTag.PerformClick()))
         Assert.Equal(#1/9/2004#, CDate(haupt.flgrSchultag(3, 26)))
         Assert.StartsWith("Deutsch" & Environment.NewLine & "5a", CStr(haupt.flgrSchultag(haupt.flgrSchultag.Row, haupt.flgrSchultag.Col)))
@@ -159,13 +145,13 @@ Public Class SchulwocheTests
         Dim haupt As Lanroto.frmJahresplan = Umgebung.Beispiel()
         Tag(haupt, #1/8/2004#)
         haupt.flgrSchultag.Select(3, Lanroto.Stunden.StundenReihe(1))
-        Klicken(haupt.flgrSchultag)
+        Umgebung.Ereignis(haupt.flgrSchultag, "OnClick", EventArgs.Empty)
         haupt.Vorhaben.Text = "Unit 3"
-        Verlassen(haupt.Vorhaben)
+        Umgebung.Ereignis(haupt.Vorhaben, "OnLeave", EventArgs.Empty)
         haupt.Plan.Text = "Test"
-        Verlassen(haupt.Plan)
+        Umgebung.Ereignis(haupt.Plan, "OnLeave", EventArgs.Empty)
         haupt.HyperLink4.Text = "http://example.org/unit3"
-        Verlassen(haupt.HyperLink4)
+        Umgebung.Ereignis(haupt.HyperLink4, "OnLeave", EventArgs.Empty)
         haupt.cmdVorhabenUebernahme.PerformClick()
         Assert.Equal("Unit 3", haupt.Durchgefuehrt.Text)
         ' Another day and back: the lesson shows its contents again.
@@ -184,7 +170,7 @@ Public Class SchulwocheTests
         Lanroto.modLehrerkalenderIni.datHeute = #5/10/2004#
         Dim zahl As String = Nothing, name As String = Nothing, geburtstag As String = Nothing
         Umgebung.Dialoge(DialogResult.OK,
-            Sub() GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(haupt.ToolBarTop, {New ToolBarButtonClickEventArgs(haupt.ToolBarButtonTagesInfo)}),
+            Sub() Umgebung.Ereignis(haupt.ToolBarTop, "OnButtonClick", New ToolBarButtonClickEventArgs(haupt.ToolBarButtonTagesInfo)),
             Function(dialog)
                 Dim info As Lanroto.frmTagesInfo = DirectCast(dialog, Lanroto.frmTagesInfo)
                 zahl = info.labNachschreiberZahl.Text

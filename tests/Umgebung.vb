@@ -19,8 +19,6 @@ Public Module Umgebung
     ''' running program (tests/run starts the runner as Programm/Lanroto.exe); the working folder
     ''' points at it, and no user is signed in.</summary>
     Public Function Neu() As String
-        If Not aufraeumenAmEnde Then AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() Aufraeumen()
-        aufraeumenAmEnde = True
         Aufraeumen()
         Dim ziel As String = IO.Path.GetDirectoryName(Application.ExecutablePath)
         If IO.Directory.Exists(IO.Path.Combine(ziel, "Daten")) Then IO.Directory.Delete(IO.Path.Combine(ziel, "Daten"), True)
@@ -33,7 +31,10 @@ Public Module Umgebung
 
     ''' <summary>The dialogs that Dialoge closed.</summary>
     Private ReadOnly geschlosseneDialoge As New List(Of Form)
-    Private aufraeumenAmEnde As Boolean
+
+    Sub New()
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() Aufraeumen()
+    End Sub
 
     ''' <summary>The windows and dialogs an earlier test left go before each fresh start and before the
     ''' test domain is unloaded, and their finalizers run here: Mono finalizes an undisposed dialog
