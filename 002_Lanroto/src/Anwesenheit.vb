@@ -254,7 +254,7 @@ Public Class Anwesenheit
     ''' True for empty, blank or parseable text. For anything else a message is shown and False is
     ''' returned.
     ''' </summary>
-    Public Shared Function DatumFormat(ByVal Datum As String) As Boolean
+    Public Shared Function DatumFormat(ByRef Datum As String) As Boolean
 
         If Datum = Nothing Then
         ElseIf RaldeRix.IsBlank(Datum) Then
@@ -443,8 +443,8 @@ Public Class Anwesenheit
             Dim gefunden As Boolean
             For neuzeile = 0 To drFehlt.Length - 1
                 gefunden = False
-                If intFeldFehltage < neuzeile Then
-                    ReDim values(0 To 5, 0 To neuzeile)
+                If intFeldFehltage <= neuzeile Then
+                    ReDim Preserve values(0 To 4, 0 To neuzeile)
                     intFeldFehltage = values.Length / 5
                 End If
                 For i = 0 To neuzeile - 1
