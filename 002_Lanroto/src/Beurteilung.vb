@@ -209,6 +209,7 @@ Public Class Beurteilung
 
         Dim frmBeurteilungen As New frmBeurteilung
         Dim dlgResult As DialogResult = frmBeurteilungen.ShowDialog
+        frmBeurteilungen.Dispose()
 
         If dlgResult = Windows.Forms.DialogResult.Cancel Then
             flgrNotenliste.Item(flgrNotenliste.Row, flgrNotenliste.Col) = Nothing
@@ -303,8 +304,8 @@ Public Class Beurteilung
 
         strQuerry = "Klasse = '" & strKlassenAendern & "' AND Fach = '" & strFachAendern & "' AND Datum >= '" & Schuljahr.Begin(datAktuellertag) & "' AND Datum <= '" & Schuljahr.Ende(datAktuellertag) & "' AND  NotenNr = '" & intNotenNr & "'"
         dtrsAusk = dsLehrerkalender.Tables("Beurteilungen").Select(strQuerry)
-        ' The fields are loaded only for exactly one match. Otherwise they keep their earlier
-        ' values.
+        ' The fields are loaded only for exactly one match. Otherwise the method ends without
+        ' opening the dialog.
         If dtrsAusk.Length = 1 Then
 
             If DataRowNotNull(dtrsAusk(0), "Korrekturmethode", Nothing, Nothing, Nothing, Nothing) Then
@@ -335,11 +336,13 @@ Public Class Beurteilung
 
             strBeurteilungGewichtung = dtrsAusk(0)("Gewichtung")
             strBeurteilungBezeichnung = dtrsAusk(0)("Kuerzel")
-        ElseIf dtrsAusk.Length > 0 Then
+        Else
+            Exit Sub
         End If
 
         boolAendern = True
         Dim dlgResult As DialogResult = frmBeurteilungsAendern.ShowDialog()
+        frmBeurteilungsAendern.Dispose()
         If dlgResult = Windows.Forms.DialogResult.Cancel Then
             boolAendern = False
 
