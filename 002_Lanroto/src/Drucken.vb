@@ -381,9 +381,9 @@ Public Class Drucken
 
                         Dim intFachliste As Integer = 0
                         For Each flgrPrintGrid In alstC1FlexGridList
+                            If alstFachListe.Count = intFachliste Then Exit For
                             Noten.GridFuellen(flgrPrintGrid, modLehrerkalenderIni.strKlasseAktuelleStunde, alstFachListe.Item(intFachliste))
                             intFachliste = intFachliste + 1
-                            If alstFachListe.Count = intFachliste Then Exit For
                         Next
                     End If
 
@@ -412,10 +412,10 @@ Public Class Drucken
 
                         ' _AlleFaecherChecked is the backing field of the AlleFaecherChecked
                         ' auto-property, so this is the same flag. On each student page, one block
-                        ' per remaining subject follows the main block.
+                        ' per remaining subject that has a spare grid follows the main block.
                         If _AlleFaecherChecked = True Then
 
-                            For intFach = 1 To alstFachListe.Count Step 1
+                            For intFach = 1 To Math.Min(alstFachListe.Count, alstC1FlexGridList.Count) Step 1
 
                                 Ait = DefineTablenListe(Doc, intFach)
 
@@ -1380,7 +1380,7 @@ Public Class Drucken
 
                         If ItemText.IndexOf(CStr(False)) > 0 Then
                             ItemText = ItemText.Insert(ItemText.IndexOf(CStr(False)), " ")
-                            ItemText = ItemText.Remove(ItemText.IndexOf(CStr(False)), 2)
+                            ItemText = ItemText.Remove(ItemText.IndexOf(CStr(False)), CStr(False).Length)
                         End If
 
                         CheckedList.Items.Add(ItemText, False)
