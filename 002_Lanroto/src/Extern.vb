@@ -16,21 +16,26 @@ Public Class ExcelAutomation
         ' be one the user already has open.
         newwbook = GetObject(stdPfad)
         newexcel = newwbook.Application
+        Dim blnSichtbar As Boolean = newexcel.Visible
         newexcel.Visible = False
-        newwbook.NewWindow()
-        newwsheet = newwbook.Sheets(1)
+        Try
+            newwbook.NewWindow()
+            newwsheet = newwbook.Sheets(1)
 
-        If TabellePruefen(newwsheet) Then
-            TabelleImportDaten(newwsheet)
-        Else
-        End If
-        newwbook.Close()
+            If TabellePruefen(newwsheet) Then
+                TabelleImportDaten(newwsheet)
+            Else
+            End If
+        Finally
+            newwbook.Close()
+            newexcel.Visible = blnSichtbar
 
-        ' Excel is quit only when at most one workbook is still listed. An instance that holds
-        ' other open workbooks stays running.
-        If newexcel.Workbooks.Count <= 1 Then
-            newexcel.Quit()
-        End If
+            ' Excel is quit only when it was not visible before the import and at most one
+            ' workbook is still listed. An instance that holds other open workbooks stays running.
+            If Not blnSichtbar AndAlso newexcel.Workbooks.Count <= 1 Then
+                newexcel.Quit()
+            End If
+        End Try
 
         ' The COM wrappers for Excel are released only when they are collected. The second
         ' collect picks up objects whose finalizers ran in the first pass, so the Excel
@@ -72,7 +77,7 @@ Public Class ExcelAutomation
                 Else
                     ' On the first mismatch a message is shown and False is returned, so no
                     ' rows are imported.
-                    If Text.ToLower <> CType(Schueler.SchuelerSpaltenExcel(Spalte), String).ToLower Then
+                    If (Text & "").ToLower <> CType(Schueler.SchuelerSpaltenExcel(Spalte), String).ToLower Then
                         Message.ExcelAutomation.TabellePruefen()
                         Return False
                     End If
@@ -373,27 +378,31 @@ Public Class Extern
 
             queryCollection = searcher.Get()
 
-            For Each queryObject In queryCollection
-                Try
-                    queryObject.ToString()
-                    RaldeRix.LanrotoOpen(Environment.NewLine & strQueryWin32 & "=" & queryObject.ToString, strPfadDatei)
-                    RaldeRix.LanrotoOpen("-- -- -- -- -- -- -- -- -- -- -- -- -- -- -- -- -- -- -- -- ", strPfadDatei)
-                Catch
-                    RaldeRix.LanrotoOpen(Environment.NewLine & strQueryWin32 & "=Fehler" & Environment.NewLine, strPfadDatei)
-                End Try
-
-                RaldeRix.LanrotoOpen("-----Properties----", strPfadDatei)
-
-                ' A property whose Value is Nothing throws on ToString. The empty Catch skips
-                ' such properties, so they do not appear in the report.
-                For Each m In queryObject.Properties
+            Try
+                For Each queryObject In queryCollection
                     Try
-                        RaldeRix.LanrotoOpen(m.Name & " = " & m.Value.ToString, strPfadDatei)
+                        queryObject.ToString()
+                        RaldeRix.LanrotoOpen(Environment.NewLine & strQueryWin32 & "=" & queryObject.ToString, strPfadDatei)
+                        RaldeRix.LanrotoOpen("-- -- -- -- -- -- -- -- -- -- -- -- -- -- -- -- -- -- -- -- ", strPfadDatei)
                     Catch
+                        RaldeRix.LanrotoOpen(Environment.NewLine & strQueryWin32 & "=Fehler" & Environment.NewLine, strPfadDatei)
                     End Try
 
+                    RaldeRix.LanrotoOpen("-----Properties----", strPfadDatei)
+
+                    ' A property whose Value is Nothing throws on ToString. The empty Catch skips
+                    ' such properties, so they do not appear in the report.
+                    For Each m In queryObject.Properties
+                        Try
+                            RaldeRix.LanrotoOpen(m.Name & " = " & m.Value.ToString, strPfadDatei)
+                        Catch
+                        End Try
+
+                    Next
                 Next
-            Next
+            Catch
+                RaldeRix.LanrotoOpen(Environment.NewLine & strQueryWin32 & "=Fehler" & Environment.NewLine, strPfadDatei)
+            End Try
             RaldeRix.LanrotoOpen(Environment.NewLine & _
                        "==================================================" & Environment.NewLine, strPfadDatei)
         Next
