@@ -326,10 +326,10 @@ Public Class FreieTage
             ' states. It is cleared again before the False return below.
             If CDate("6.Januar" & datCallDate.Year) = datCallDate Then
                 strFeiertag = "Heilige 3 Könige"
-                ' These are plain substring searches. The state name must be spelled exactly as in
-                ' the list, with the same case, and a name found inside a longer entry also
-                ' matches, as "Sachsen" inside "Sachsen-Anhalt".
-                If "Baden-Württenberg, Bayern, Sachsen-Anhalt".IndexOf(Bundesland.NameAktuell) >= 0 Then
+                ' This list is compared entry by entry, the ones below are plain substring searches.
+                ' The state name must be spelled exactly as in the list, with the same case, and in
+                ' a substring search a name found inside a longer entry also matches.
+                If Array.IndexOf("Baden-Württenberg, Bayern, Sachsen-Anhalt".Split(New String() {", "}, StringSplitOptions.None), Bundesland.NameAktuell) >= 0 Then
                     Return True
                 End If
             End If
@@ -368,8 +368,8 @@ Public Class FreieTage
         Return False
     End Function
     ''' <summary>
-    ''' Nationwide Austrian days return at once. Nationalfeiertag on 26 October counts only from
-    ''' 1954 to 1990.
+    ''' Nationwide Austrian days return at once. Nationalfeiertag on 26 October counts every
+    ''' year.
     ''' </summary>
     Private Shared Function FeierTagAustria(ByVal datCallDate As Date, Optional ByRef strFeiertag As String = Nothing) As Boolean
         If FeierTagEinheitlich(datCallDate, strFeiertag) Then Return True
@@ -383,7 +383,7 @@ Public Class FreieTage
         ElseIf CDate("15.August" & datCallDate.Year) = datCallDate Then
             strFeiertag = "Mariä Himmmelfahrt"
             Return True
-        ElseIf CDate("26.Oktober" & datCallDate.Year) = datCallDate And datCallDate.Year > 1953 And datCallDate.Year <= 1990 Then
+        ElseIf CDate("26.Oktober" & datCallDate.Year) = datCallDate Then
             strFeiertag = "Nationalfeiertag"
             Return True
         ElseIf CDate("1.November" & datCallDate.Year) = datCallDate Then
@@ -418,7 +418,7 @@ Public Class FreieTage
         If Karfreitag(datCallDate.Year) = datCallDate Then
             strFeiertag = "Karfreitag"
             Return True
-        ElseIf CDate("08.August" & datCallDate.Year) = datCallDate Then
+        ElseIf CDate("01.August" & datCallDate.Year) = datCallDate Then
             strFeiertag = "Nationalfeiertag"
             Return True
         ElseIf CDate("26.Dezember" & datCallDate.Year) = datCallDate Then
