@@ -297,7 +297,7 @@ Public Class Jahresplan
                     ' Once the current day is found, boolNow blocks later matches on today or
                     ' datScroll. Before that, each match on either of them moves the cursor
                     ' target, and the later date in the loop wins.
-                    If datBuffer = datAktuellertag And flgrJahresplan.Row > 11 Then
+                    If datBuffer = datAktuellertag Then
                         intNowColmn = intColumn
                         intNowRow = intRow
                         boolNow = False
