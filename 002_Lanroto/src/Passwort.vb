@@ -32,9 +32,8 @@ Public Class Passwort
 				' password clears both.
 				If RaldeRix.DataRowNotNull(drProgramm(0), "Passwort", Nothing, Nothing, Nothing, Nothing) Then
 					Benutzerkennwort = CType(drProgramm(0).Item("Passwort"), String)
-					' Dateiname is cast without a null check, so a DBNull value there throws
-					' InvalidCastException.
-					BenutzerPfad = CType(drProgramm(0).Item("Dateiname"), String)
+					' A DBNull value in Dateiname leaves the path empty.
+					BenutzerPfad = If(IsDBNull(drProgramm(0).Item("Dateiname")), vbNullString, CType(drProgramm(0).Item("Dateiname"), String))
 					Return True
 				Else
 					BenutzerPfad = vbNullString
