@@ -109,8 +109,8 @@ Public Class RaldeRix
         ' Lines are appended to the caller's list, which is not cleared here and must already
         ' exist.
         Dim dIntIndexOf1 As Integer = 0
-        ' Holds the start index of each line break found, in slots 0 to 50. Slot iLaufI - 1 is
-        ' always the previous break.
+        ' Holds the start index of each line break found, starting with slots 0 to 50 and grown
+        ' when more breaks are found. Slot iLaufI - 1 is always the previous break.
         Dim dIntEnvironmentNewLine(50) As Integer
         Dim iLaufI As Integer = 0
         Dim intTextLength As Integer = 0
@@ -127,6 +127,9 @@ Public Class RaldeRix
 
         ' Searching from index 2 means a break starting before index 2 is not found.
         dIntIndexOf1 = dIntIndexOf1 + 2
+        If dIntIndexOf1 > Text.Length Then
+            dIntIndexOf1 = Text.Length
+        End If
         dIntIndexOf1 = Text.IndexOf(Environment.NewLine, dIntIndexOf1)
 
         dIntEnvironmentNewLine(iLaufI) = dIntIndexOf1
@@ -152,6 +155,9 @@ Public Class RaldeRix
             If dIntIndexOf1 <= 0 Then
                 Exit Do
             Else
+                If iLaufI > dIntEnvironmentNewLine.GetUpperBound(0) Then
+                    ReDim Preserve dIntEnvironmentNewLine(iLaufI * 2)
+                End If
                 dIntEnvironmentNewLine(iLaufI) = dIntIndexOf1
                 ' The start is the previous break + its length + 1 for Mid's 1-based index. The
                 ' length is the gap minus the break characters. For "ab", CrLf, "cd", CrLf,
@@ -161,7 +167,7 @@ Public Class RaldeRix
 
         Loop While dIntIndexOf1 > 0
 
-        If iLaufI > 1 Then
+        If dIntEnvironmentNewLine(0) >= 0 Then
             ' Takes the text after the last break. In the example, Mid(Text, 9) gives "ef".
             alstEnvironmentNewLine.Add(Mid(Text, dIntEnvironmentNewLine(iLaufI - 1) + Environment.NewLine.Length + 1))
         End If
@@ -617,6 +623,7 @@ Public Class RaldeRix
         iFile.WriteLine(strTextInDatei)
 
         iFile.Close()
+        Return True
 
     End Function
 
