@@ -1357,7 +1357,13 @@ Public Class Schueler
         ' Schülerdaten Strasse usw. eintragen
 
         strSchuelerDaten = dsLehrerkalender.Tables("SchuelerDaten").Select(pString)
-        ' A SchuelerDaten row for this pupil must exist before this runs.
+        ' A missing SchuelerDaten row for this pupil is created here.
+        If strSchuelerDaten.Length <= 0 Then
+            Dim rowSchuelerDatenNeu As DataRow = dsLehrerkalender.Tables("SchuelerDaten").NewRow()
+            rowSchuelerDatenNeu.Item("schuelernummer") = intSchuelernr
+            dsLehrerkalender.Tables("SchuelerDaten").Rows.Add(rowSchuelerDatenNeu)
+            strSchuelerDaten = New DataRow() {rowSchuelerDatenNeu}
+        End If
         strSchuelerDaten(0).Item("m_w") = FlexGrid.Item(LastRow, intSchColm_w)
         strSchuelerDaten(0).Item("Strasse") = FlexGrid.Item(LastRow, intSchColStrasse)
         strSchuelerDaten(0).Item("PLZ") = FlexGrid.Item(LastRow, intSchColPLZ)
@@ -1384,7 +1390,7 @@ Public Class Schueler
     End Sub
 
     ''' <summary>
-    ''' If no Schueler row matches, the ByRef arguments are left unchanged. The number is placed in
+    ''' If no Schueler row matches, the ByRef arguments are set to Nothing. The number is placed in
     ''' the filter unquoted.
     ''' </summary>
     Public Shared Sub Ident(ByVal strSchuelernummer As String, ByRef Name As String, ByRef Vorname As String, _
@@ -1395,6 +1401,11 @@ Public Class Schueler
         pString = "schuelernummer=" & strSchuelernummer
         strSchueler = dsLehrerkalender.Tables("Schueler").Select(pString)
         If strSchueler.Length <= 0 Then
+            Name = Nothing
+            Vorname = Nothing
+            Gebdat = Nothing
+            NameErzBerech = Nothing
+            NameErzBerech2 = Nothing
         Else
 
             If RaldeRix.DataRowNotNull(strSchueler(0), "Name", Nothing, Nothing, Nothing, Nothing) Then
@@ -1436,6 +1447,8 @@ Public Class Schueler
         pString = "schuelernummer=" & strSchuelernummer
         strSchueler = dsLehrerkalender.Tables("Schueler").Select(pString)
         If strSchueler.Length <= 0 Then
+            Name = Nothing
+            Vorname = Nothing
         Else
             If RaldeRix.DataRowNotNull(strSchueler(0), "Name", Nothing, Nothing, Nothing, Nothing) Then
                 Name = CType(strSchueler(0).Item("Name"), String)
@@ -1455,7 +1468,7 @@ Public Class Schueler
     ByVal BottomRow As Integer)
         alstKopieren.Clear()
         ' The list is cleared first, so a rejected copy leaves nothing to paste.
-        If TopRow <= 0 Or CStr(TopRow) = Nothing Then
+        If TopRow < intSchuelerTopRow Or CStr(TopRow) = Nothing Then
             Message.Schueler.Kopieren()
         Else
             Dim intKopieren As Integer
