@@ -31,9 +31,10 @@ Public Class Schuljahr
             " Jahr=" & datCallDate.Year.ToString
         rowFerien = dsLehrerkalender.Tables("Ferien").Select(strSelect)
         If rowFerien.Length = 0 Then
-            ' With no holiday row for the year, the school year is taken to begin on 1.8. of
-            ' datCallDate's own year, even if datCallDate lies before August. CDate reads the text
-            ' with the current culture, so "1.8." means day.month only under a day-first setting.
+            ' With no holiday row for the year, the school year is taken to begin on the last 1.8.
+            ' on or before datCallDate. CDate reads the text with the current culture, so "1.8."
+            ' means day.month only under a day-first setting.
+            If datCallDate.Month < 8 Then Return CDate("1.8." & (datCallDate.Year - 1).ToString)
             Return CDate("1.8." & (datCallDate.AddMonths(0).Year).ToString)
         Else
             'rowFerien(0) hat Werte
@@ -153,9 +154,9 @@ Public Class Schuljahr
                     ' The school year ends the day before the next Sommervon.
                     Ende = datWorkDate.AddDays(-1)
                     If Ende.DayOfWeek = DayOfWeek.Sunday Then
-                        Ende = Ende.AddDays(-1)
-                    ElseIf Ende.DayOfWeek = DayOfWeek.Saturday Then
                         Ende = Ende.AddDays(-2)
+                    ElseIf Ende.DayOfWeek = DayOfWeek.Saturday Then
+                        Ende = Ende.AddDays(-1)
                     End If
                     Exit Function
                 Else
@@ -184,9 +185,9 @@ Public Class Schuljahr
                             datWorkDate = CDate(rowAktuellFerien(0).Item("Sommervon")).AddMonths(0)
                             Ende = datWorkDate.AddDays(-1)
                             If Ende.DayOfWeek = DayOfWeek.Sunday Then
-                                Ende = Ende.AddDays(-1)
-                            ElseIf Ende.DayOfWeek = DayOfWeek.Saturday Then
                                 Ende = Ende.AddDays(-2)
+                            ElseIf Ende.DayOfWeek = DayOfWeek.Saturday Then
+                                Ende = Ende.AddDays(-1)
                             End If
                             Exit Function
                         End If
@@ -215,9 +216,9 @@ Public Class Schuljahr
                             datWorkDate = CDate(rowNaechsteFerien(0).Item("Sommervon"))
                             Ende = datWorkDate.AddMonths(0).AddDays(-1)
                             If Ende.DayOfWeek = DayOfWeek.Sunday Then
-                                Ende = Ende.AddDays(-1)
-                            ElseIf Ende.DayOfWeek = DayOfWeek.Saturday Then
                                 Ende = Ende.AddDays(-2)
+                            ElseIf Ende.DayOfWeek = DayOfWeek.Saturday Then
+                                Ende = Ende.AddDays(-1)
                             End If
                             Exit Function
                         End If
@@ -247,7 +248,7 @@ Public Class Schuljahr
         'wurde kein Halbjahr im Datum gefunden?
         If Halbjahr = CDate("#12:00:00 AM#") Then
             'der 15.2. als Standard
-            Halbjahr = CDate("15.02." & Schuljahr.Ende(datAktuellertag).Year.ToString)
+            Halbjahr = CDate("15.02." & Schuljahr.Ende(datCallDate).Year.ToString)
             'ist der Tag ein Sonntag, ein Feiertag oder ein Ferientag?
             'dann einen Tag zurück
             While _
@@ -274,9 +275,9 @@ Public Class Schuljahr
         HalbjahrAnfang = Schuljahr.Begin(datCallDate)
         ' The half-year date itself counts as part of the first half. Only later dates start the
         ' second half on that date.
-        If datCallDate <= Schuljahr.HalbjahrDatum(datCallDate) Then
+        If datCallDate <= Schuljahr.Halbjahr(datCallDate) Then
         Else
-            HalbjahrAnfang = HalbjahrDatum(datCallDate)
+            HalbjahrAnfang = Halbjahr(datCallDate)
         End If
     End Function
 
@@ -290,8 +291,7 @@ Public Class Schuljahr
     '** Datum: 17.02.06
     '*
     Public Shared Function HalbjahrEnde(ByVal datCallDate As Date) As Date
-        ' This uses Halbjahr, which has the 15.2. fallback, while HalbjahrAnfang uses
-        ' HalbjahrDatum directly.
+        ' This uses Halbjahr, which has the 15.2. fallback, as does HalbjahrAnfang.
         HalbjahrEnde = Halbjahr(datCallDate)
         If datCallDate <= HalbjahrEnde Then
         Else
