@@ -24,6 +24,11 @@ Public Class Stunden
             strFilter = "Datum = " & datDatum.ToString("#M/d/yy#") & " AND Stunde = " & intStunde
             drStunde = dsLehrerkalender.Tables("Stunden").Select(strFilter)
             drStunde7 = dsLehrerkalender.Tables("Stunden7").Select(strFilter)
+            drStunde1 = dsLehrerkalender.Tables("Stunden1").Select(strFilter)
+            If drStunde.Length > 0 And drStunde7.Length <= 0 Then
+                NeuerDatensatz(datDatum, intStunde, "Stunden7")
+                drStunde7 = dsLehrerkalender.Tables("Stunden7").Select(strFilter)
+            End If
             ' With a period given, a Stunden1 row is added only when a lesson exists and no link
             ' row is loaded. When there is neither a lesson nor a note, a Stunden7 row is added
             ' and its count is returned, so the caller sees a value above 0 although drStunde is
@@ -643,6 +648,7 @@ Public Class Stunden
                 If HyperLink4.Text = Nothing Then
                     Stunden.HypelinkLoeschen(datAktuellePruefung, intStunde, "Stunden1", "HyperLink4")
                 Else
+                    Stunden.access(datAktuellePruefung, intStunde, HyperLink4)
                     Daten.speichern("HyperLink4", HyperLink4)
                 End If
                 ' In one-time mode every branch leaves the loop after the first date, so only the
@@ -1484,7 +1490,7 @@ Public Class Stunden
 
         Public Shared Function speichern(ByVal TabellenFeld As String, ByVal HyperLink As DavidVidmar.Windows.Forms.LinkTextBox) As Boolean
 
-            If drStunde.Length = 0 Then
+            If drStunde1.Length = 0 Then
                 Return False
             Else
                 drStunde1(0).Item(TabellenFeld) = HyperLink.Text
