@@ -20,7 +20,7 @@ Public Class frmBeurteilung
 
         Me.Text = strProgrammName & " / Beurteilung"
 
-        cboNotenschluessel.Items.Add("Linear")
+        If Not cboNotenschluessel.Items.Contains("Linear") Then cboNotenschluessel.Items.Add("Linear")
 
         'Feldinhalte holen
         Beurteilung.DefHolen(txtBezeichnung.Text, _
