@@ -520,7 +520,7 @@ Partial Public Class frmJahresplan
             cbo2Fach.Text = strFachAktuelleStunde
             cbo2Klasse.Text = strKlasseAktuelleStunde
             Call Noten.GridFuellen(flgrNotenliste, cbo2Klasse.Text, cbo2Fach.Text)
-            If i <> flgrNotenliste.Row Then i = flgrNotenliste.Row
+            If i >= flgrNotenliste.Rows.Count Then i = flgrNotenliste.Row
             flgrNotenliste.Select(i, j)
             'Rahmen Halbjahr markieren
             Call Noten.ToolbarHalbjahr(Me.flgrNotenliste, Me.ToolBarButton1Halbesjahr)
