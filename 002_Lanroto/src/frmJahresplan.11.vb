@@ -505,6 +505,7 @@ Partial Public Class frmJahresplan
         frmInfo = New System.Windows.Forms.Form
         frmInfo = New frmTagesInfo
         frmInfo.ShowDialog()
+        frmInfo.Dispose()
     End Sub
     '>>>>>
 End Class
