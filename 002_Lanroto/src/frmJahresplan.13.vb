@@ -149,10 +149,12 @@ Partial Public Class frmJahresplan
 			' Setting Text raises TextChanged, which hides cboJahr, so Visible must be set after
 			' this line or the box never shows.
 			cboJahr.Text = CStr(Schuljahr.Begin(datAktuellertag).Year)
-			' The range 1929 to 2050 is added on every right-click without clearing Items first.
-			For intZ = 1929 To 2050
-				cboJahr.Items.Add(intZ)
-			Next
+			' The range 1929 to 2050 is added only while the list is still empty.
+			If cboJahr.Items.Count = 0 Then
+				For intZ = 1929 To 2050
+					cboJahr.Items.Add(intZ)
+				Next
+			End If
 			' This comes last for the same reason. Moving it above the Text assignment leaves the
 			' box hidden.
 			cboJahr.Visible = True
@@ -163,9 +165,11 @@ Partial Public Class frmJahresplan
 		If e.Button = MouseButtons.Right Then
 			Dim intZ As Integer
 			cboJahr.Text = CStr(Schuljahr.Begin(datAktuellertag).Year)
-			For intZ = 1929 To 2050
-				cboJahr.Items.Add(intZ)
-			Next
+			If cboJahr.Items.Count = 0 Then
+				For intZ = 1929 To 2050
+					cboJahr.Items.Add(intZ)
+				Next
+			End If
 			cboJahr.Visible = True
 		End If
 	End Sub
