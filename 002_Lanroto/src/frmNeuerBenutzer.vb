@@ -95,10 +95,11 @@ Public Class frmNeuerBenutzer
         txtPasswortBis.Enabled = False
         txtPasswortBisText = txtPasswortBis.Text
         '*** Falls Passwort und Bestätigung nicht übereinstimmen
-        If txtPasswortNeu.Text <> Nothing And Passwort.BenutzerkennwortNeu <> txtPasswortBisText Then
+        If (txtPasswortNeu.Text = Nothing And txtPasswortBisText <> Nothing) Or (txtPasswortNeu.Text <> Nothing And Passwort.BenutzerkennwortNeu <> txtPasswortBisText) Then
             Message.Passwort.NichtUeberein()
             txtPasswortBis.Text = Nothing
             txtPasswortNeu.Text = Nothing
+            If txtBenutzer.Text <> Passwort.Benutzernamen Then cmdOKNeuerBenutzer.Enabled = False
             txtPasswortNeu.Enabled = True
             txtPasswortBis.Enabled = False
             txtPasswortNeu.Select()
