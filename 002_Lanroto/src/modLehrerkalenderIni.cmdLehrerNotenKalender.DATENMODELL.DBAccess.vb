@@ -60,9 +60,10 @@ Public Class DBAccess
         Try
             adoConnection.Open()
             adoAdapter.Update(dsLehrerkalenderConnection, strDataSetTabelle)
-        Catch
-            ' A failed Update shows no message to the user. Finally closes the connection in every
+        Catch ex As Exception
+            ' A failed Update shows its error to the user. Finally closes the connection in every
             ' case.
+            MessageBox.Show(ex.ToString)
             adoConnection.Close()
         Finally
             adoConnection.Close()
@@ -210,7 +211,7 @@ Public Class DBAccess
 
     ''' <summary>
     ''' This must run before any AdoAdapterFill or AdoAdapterUpdate. An adapter left as Nothing ends
-    ''' in an error message when read and fails without a message when saved.
+    ''' in an error message when read or saved.
     ''' </summary>
     Public Shared Sub Verbindungen(ByVal OleDbDataAdapterDarstellungschema As System.Data.OleDb.OleDbDataAdapter, _
         ByVal OleDbDataAdapterGrundeinstellungen As System.Data.OleDb.OleDbDataAdapter, ByVal OleDbDataAdapterStunden As System.Data.OleDb.OleDbDataAdapter, _
