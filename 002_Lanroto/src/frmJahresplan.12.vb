@@ -86,6 +86,7 @@ Partial Public Class frmJahresplan
             frmTagesInformation = New frmTagesInfo()
 
             frmTagesInformation.ShowDialog()
+            frmTagesInformation.Dispose()
 
         End If
     End Sub
