@@ -35,12 +35,17 @@ Public Class DruckenTests
         ' the school day shows the first lesson of the year: Deutsch in 5a
         Umgebung.Schuljahr(haupt, 2003)
         Dim vorher As Integer = Pdfs()
-        Dim zeilen() As String = Nothing
+        Dim zeilen() As String = Nothing, einzeln As String = Nothing
         Umgebung.Dialoge(DialogResult.OK, Sub() haupt.MenuItemNotenliste.PerformClick(),
                          Function(dialog)
                              Dim liste As Lanroto.frmDruckListe = TryCast(dialog, Lanroto.frmDruckListe)
                              If liste Is Nothing Then Return False
                              zeilen = liste.C1PrintDocument1.PageText(0).Split({vbCrLf}, StringSplitOptions.None)
+                             ' One page per pupil with all subjects: 5a has lessons in Deutsch only.
+                             liste.chkEinzelschueler.Checked = True
+                             liste.chkAlleFaecher.Checked = True
+                             liste.cmdVorschau.PerformClick()
+                             einzeln = liste.C1PrintDocument1.PageText(0)
                              liste.cmdDrucken.PerformClick()
                              liste.cmdSchliessen.PerformClick()
                              Return True
@@ -51,6 +56,8 @@ Public Class DruckenTests
             If z Like "#.*" Then schueler.Add(z.Split(vbTab)(1))
         Next
         Assert.Equal({"Bauer", "Fischer", "Hoffmann", "Klein", "Neumann", "Schulz"}, schueler)
+        Assert.Contains("Bauer", einzeln)
+        Assert.DoesNotContain("Fischer", einzeln)
         NeuesPdf(vorher)
         haupt.Dispose()
     End Sub

@@ -64,6 +64,8 @@ Public Class JahresplanTests
         Assert.Equal("2002", CStr(plan(1, 38)))
         haupt.cmdJahrRueck.PerformClick()
         Assert.Equal(#8/1/2003#, CDate(plan(1, 39)))
+        ' Without a holiday row for the year, a school year begins on the 1 August before the day.
+        Assert.Equal(#8/1/2028#, Lanroto.Schuljahr.Begin(#3/1/2029#))
         ' A click on a day moves the day and then the week view to it.
         Waehlen(haupt, #9/10/2003#)
         Assert.Equal(#9/10/2003#, Lanroto.Verwaltung.Datum(haupt.flgrSchultag))
@@ -147,6 +149,8 @@ Public Class JahresplanTests
         Lanroto.Bundesland.NameAktuell = "Sachsen"
         Assert.True(Lanroto.FreieTage.FeierTag(#11/17/2004#, name))
         Assert.Equal("Buß- und Bettag", name)
+        ' Heilige 3 Könige is kept in Sachsen-Anhalt, not in Sachsen.
+        Assert.False(Lanroto.FreieTage.FeierTag(#1/6/2004#, name))
     End Sub
 
 End Class

@@ -159,6 +159,19 @@ Public Class SchulwocheTests
         Assert.Equal("", haupt.Vorhaben.Text & haupt.HyperLink4.Text)
         haupt.cmdTagzurueck.PerformClick()
         Assert.Equal({"Unit 3", "Unit 3", "Test", "http://example.org/unit3"}, {haupt.Vorhaben.Text, haupt.Durchgefuehrt.Text, haupt.Plan.Text, haupt.HyperLink4.Text})
+        ' A link typed into a free period, then a weekly lesson there: every week gets the link.
+        haupt.TabControlModule.SelectedTab = haupt.TabPageSchulwoche
+        Rechtsklick(haupt, Lanroto.Stunden.StundenReihe(3), DayOfWeek.Thursday)
+        haupt.HyperLink4.Text = "http://example.org/unit4"
+        Umgebung.Ereignis(haupt.HyperLink4, "OnLeave", EventArgs.Empty)
+        haupt.cmnuStundeItemStundeWoechentlich.PerformClick()
+        haupt.cb1Fach.SelectedItem = "Englisch"
+        haupt.cb1Klasse.SelectedItem = "7c"
+        For Each tag As Date In {#1/8/2004#, #1/15/2004#}
+            Assert.Equal("7c", CStr(Assert.Single(Stunden(tag, 3))("Klasse")))
+            Dim link As DataRow = Lanroto.modLehrerkalenderIni.dsLehrerkalender.Tables("Stunden1").Select("Datum = #" & tag.ToString("M\/d\/yyyy") & "# AND Stunde = 3").Single()
+            Assert.Equal("http://example.org/unit4", CStr(link("HyperLink4")))
+        Next
         haupt.Dispose()
     End Sub
 

@@ -106,6 +106,7 @@ Public Module Umgebung
                                                                         If Not bedienen(dialog) Then dialog.DialogResult = antwort
                                                                     Catch ex As Exception
                                                                         If fehler Is Nothing Then fehler = ex
+                                                                        dialog.DialogResult = antwort
                                                                     End Try
                                                                 End Sub)
                                          End If
