@@ -1,4 +1,4 @@
-' Jobs 1, 3, 4, 16 and 19: start, sign-in, example user, save and exit, info and activation.
+' Start, sign-in, example user, save and exit, info and activation.
 Public Class AnmeldungTests
 
     <Fact>

@@ -1,4 +1,4 @@
-' Jobs 2 and 5: the first user on a fresh install; changing user name and password.
+' The first user on a fresh install; changing user name and password.
 Public Class BenutzerTests
 
     <Fact>

@@ -1,4 +1,4 @@
-' Jobs 14 and 15 of PLAN.md: page preview / print of the visible grid, and the print lists through the
+' Page preview / print of the visible grid, and the print lists through the
 ' print-list dialog. The printer is CUPS' PDF printer: each print lands as a PDF in ~/PDF.
 Public Class DruckenTests
 

@@ -1,4 +1,4 @@
-' Job 13: the settings (Grundeinstellungen), worked through the main window's buttons.
+' The settings (Grundeinstellungen), worked through the main window's buttons.
 Public Class GrundeinstellungenTests
 
     ''' <summary>Opens the settings as the menu does and shows the given tab.</summary>

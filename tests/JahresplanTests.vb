@@ -1,4 +1,4 @@
-' Jobs 6 and 9 of PLAN.md: the year plan with holidays and the teacher's free days, and the
+' The year plan with holidays and the teacher's free days, and the
 ' holidays and public holidays of a federal state (Bundesland-Kalender); through frmJahresplan.
 Public Class JahresplanTests
 

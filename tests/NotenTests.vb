@@ -1,4 +1,4 @@
-' Job 11 of PLAN.md: grades (tab Noten), assessments (frmBeurteilung), correction grades and the
+' Grades (tab Noten), assessments (frmBeurteilung), correction grades and the
 ' pupils of the grade list; through frmJahresplan's grid, menus and toolbar as a user works them.
 ' The example data: school year 2003/2004, Deutsch in 5a with KA1 (3-, 26.9.), mdl1 (1-, 14.11.)
 ' and KA2 (2, 12.3.) for Anna Bauer; the first half-year ends in February.

@@ -1,6 +1,5 @@
-' Jobs 10 and 12 of PLAN.md and the grade note of job 11: students (tab Schüler) with their data and
-' note, the grade note, attendance and the summary of missed days; through frmJahresplan's grids,
-' menus and handlers as a user works them.
+' Students (tab Schüler) with their data and note, the grade note, attendance and the summary of
+' missed days; through frmJahresplan's grids, menus and handlers as a user works them.
 Public Class SchuelerTests
 
     ' The example user, the year plan paged to the school year 2003/2004 and the tab shown: its first

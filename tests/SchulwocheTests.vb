@@ -1,4 +1,4 @@
-' Jobs 7 and 8 of PLAN.md: school week (lessons once or weekly, Konferenz, supervision), school day
+' School week (lessons once or weekly, Konferenz, supervision), school day
 ' and lesson contents, day info; through frmJahresplan's menus and buttons.
 Public Class SchulwocheTests
 

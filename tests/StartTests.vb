@@ -1,5 +1,5 @@
 
-' Job 1: the start compares the library's title before the splash screen opens.
+' The start compares the library's title before the splash screen opens.
 Public Class StartTests
 
     <Fact>

@@ -1,4 +1,4 @@
-' Jobs 17, 18 and 20 of PLAN.md: archive and restore, example data, delete a school year and all
+' Archive and restore, example data, delete a school year and all
 ' data, student import from a workbook, help and offline presentation; through frmJahresplan's menus.
 Public Class VerwaltungTests
 
