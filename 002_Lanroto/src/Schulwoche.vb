@@ -535,8 +535,7 @@ Public Class Schulwoche
     End Sub
 
     Public Sub JgJahresplanAufrufen(ByVal flgrStundenplan As C1.Win.C1FlexGrid.C1FlexGrid, ByRef intFlgrFocusSpalte As Integer, ByRef intFlgrFocusZeile As Integer)
-        Dim frmJahresplanDarstellung As Form = New System.Windows.Forms.Form
-        frmJahresplanDarstellung = New frmJahresplan
+        Dim frmJahresplanDarstellung As Form = New frmJahresplan
         ' datAktuellertag changes only when a day column is selected, because column 0 holds
         ' lesson numbers.
         If flgrStundenplan.Col > 0 Then datAktuellertag = Verwaltung.Datum(flgrStundenplan, 0, 0)

@@ -502,7 +502,6 @@ Partial Public Class frmJahresplan
     Private Sub cmdTagesInfo_Click(ByVal sender As System.Object, _
                                    ByVal e As System.EventArgs)
         Dim frmInfo As System.Windows.Forms.Form
-        frmInfo = New System.Windows.Forms.Form
         frmInfo = New frmTagesInfo
         frmInfo.ShowDialog()
         frmInfo.Dispose()

@@ -82,8 +82,7 @@ Partial Public Class frmJahresplan
                 datAktuellertag = Verwaltung.Datum(flgrSchultag, 0, 0)
             End If
 
-            Dim frmTagesInformation As New System.Windows.Forms.Form
-            frmTagesInformation = New frmTagesInfo()
+            Dim frmTagesInformation As System.Windows.Forms.Form = New frmTagesInfo()
 
             frmTagesInformation.ShowDialog()
             frmTagesInformation.Dispose()

@@ -126,8 +126,7 @@ Public Class frmNeuerBenutzer
             End If
             Passwort.Speichern()
             NeuerBenutzer.DBSpeichern()
-            Dim frmAdo As New System.Windows.Forms.Form
-            frmAdo = New frmAdoConnection()
+            Dim frmAdo As System.Windows.Forms.Form = New frmAdoConnection()
             frmAdo.Show()
             NeuerBenutzer.Speichern2()
             NeuerBenutzer.DBSpeichern()

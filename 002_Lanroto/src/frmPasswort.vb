@@ -31,8 +31,7 @@ Partial Public Class frmPasswort
 		'---- Passwort für öffnen der DB
 		DBKennwort = "<DB_PASSWORD>"
 
-		Dim frm As New Form
-		frm = New frmAdoConnection
+		Dim frm As Form = New frmAdoConnection
 		frm.Show()
 		'----
 		'Passwort lösch
@@ -82,8 +81,7 @@ Partial Public Class frmPasswort
 		End If
 		
 		Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
-		Dim frm As New Form
-		frm = New frmAdoConnection
+		Dim frm As Form = New frmAdoConnection
 		frm.Show()
 		
 		'Update-Routine F_Zeugniss in UpdateFehler
@@ -119,12 +117,10 @@ Partial Public Class frmPasswort
 		Verwaltung.BackupSafe()
 		Verwaltung.LanrotoDatum()
 		'Fenster nur neue Öffnen bei Start
-		Dim frm1 As New Form
-		frm1 = New frmJahresplan
+		Dim frm1 As Form = New frmJahresplan
 		frm1.Show()
 		
-		Dim frm2 As New Form
-		frm2 = New frmTagesInfo
+		Dim frm2 As Form = New frmTagesInfo
 		' This is modal with the year plan as owner, so this form is hidden only after the day
 		' overview closes.
 		frm2.ShowDialog(frm1)
