@@ -22,13 +22,8 @@ Public Class Stunden
             ' The date is written as a #...# literal in month, day, two-digit-year order. The "/"
             ' in the format is replaced by the current culture's date separator.
             strFilter = "Datum = " & datDatum.ToString("#M/d/yy#") & " AND Stunde = " & intStunde
-            drStunde = dsLehrerkalender.Tables("Stunden").Select(strFilter)
-            drStunde7 = dsLehrerkalender.Tables("Stunden7").Select(strFilter)
-            drStunde1 = dsLehrerkalender.Tables("Stunden1").Select(strFilter)
-            If drStunde.Length > 0 And drStunde7.Length <= 0 Then
-                NeuerDatensatz(datDatum, intStunde, "Stunden7")
-                drStunde7 = dsLehrerkalender.Tables("Stunden7").Select(strFilter)
-            End If
+            ' Loads the three row sets and adds the note row of a lesson that has none.
+            access(datDatum, intStunde)
             ' With a period given, a Stunden1 row is added only when a lesson exists and no link
             ' row is loaded. When there is neither a lesson nor a note, a Stunden7 row is added
             ' and its count is returned, so the caller sees a value above 0 although drStunde is

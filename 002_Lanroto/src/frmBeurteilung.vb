@@ -20,8 +20,6 @@ Public Class frmBeurteilung
 
         Me.Text = strProgrammName & " / Beurteilung"
 
-        If Not cboNotenschluessel.Items.Contains("Linear") Then cboNotenschluessel.Items.Add("Linear")
-
         'Feldinhalte holen
         Beurteilung.DefHolen(txtBezeichnung.Text, _
                               txtGewichtung.Text, _
