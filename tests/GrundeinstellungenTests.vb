@@ -36,6 +36,10 @@ Public Class GrundeinstellungenTests
         Oeffnen(haupt, haupt.TabPageFach)
         Eintragen(haupt.flgrFach, haupt.cmdNeuFach, "Physik")
         Eintragen(haupt.flgrFach, haupt.cmdNeuFach, "Chemie")
+        ' A new row deleted before it is saved is not stored, and nothing else in its place.
+        Eintragen(haupt.flgrFach, haupt.cmdNeuFach, "Kunst")
+        haupt.flgrFach.Row = 3
+        haupt.cmdLoeschenFach.PerformClick()
         Assert.StartsWith("Nach Ändern der Grundeinstellungen", Speichern(haupt.cmdUebernehmenFach, haupt.cmdOKFach).Single())
         haupt.MenuItemNoten.PerformClick()
         Assert.Equal({"Chemie", "Physik"}, haupt.cbo2Fach.Items.Cast(Of String)().OrderBy(Function(s) s))

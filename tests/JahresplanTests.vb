@@ -131,6 +131,8 @@ Public Class JahresplanTests
         Assert.Equal(#4/4/2021#, Lanroto.FreieTage.Ostern(2021))
         Assert.Equal(#4/20/2025#, Lanroto.FreieTage.Ostern(2025))
         Assert.Equal(#3/28/2027#, Lanroto.FreieTage.Ostern(2027))
+        Assert.Equal(#4/15/2001#, Lanroto.FreieTage.Ostern(2001))
+        Assert.Equal(#4/2/2051#, Lanroto.FreieTage.Ostern(2051))
         Assert.Equal(#5/29/2025#, Lanroto.FreieTage.Himmelfahrt(2025))
     End Sub
 

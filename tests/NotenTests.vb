@@ -148,6 +148,15 @@ Public Class NotenTests
         Assert.DoesNotContain("Test1", Enumerable.Range(0, grid.Cols.Count).Select(Function(c) CStr(grid(0, c))))
         Assert.Empty(Beurteilungen("Test1"))
         Assert.Equal(1.25, CDbl(grid(bauer, Spalte(grid, "1.M"))))
+        ' An assessment stored without a kind counts in neither average, and a grade in it is kept.
+        Beurteilungen("KA2")(0)("Notenart") = DBNull.Value
+        Lanroto.Noten.GridFuellen(grid, "5a", "Deutsch")
+        Assert.Empty(Eingeben(grid, bauer, Spalte(grid, "KA2"), "4"))
+        Assert.Equal("4", CStr(Assert.Single(NotenDaten(1, 25))("Note")))
+        ' With an average column missing from the school year the list is still filled.
+        Lanroto.modLehrerkalenderIni.dsLehrerkalender.Tables("Beurteilungen").Select("Klasse = 'Notendurchschnitt' AND Kuerzel = '1.M' AND NotenNr > 11")(0).Delete()
+        Lanroto.Noten.GridFuellen(grid, "5a", "Deutsch")
+        Assert.Equal(bauer, Zeile(grid, "Bauer"))
         haupt.Dispose()
     End Sub
 
@@ -201,6 +210,43 @@ Public Class NotenTests
         Assert.Single(NotenDaten(2, 26))
         Umgebung.Dialoge(DialogResult.OK, Sub() haupt.MenuItemSpeichern.PerformClick())
         Assert.Null(Lanroto.modLehrerkalenderIni.dsLehrerkalender.Tables("NotenDaten").GetChanges())
+        haupt.Dispose()
+    End Sub
+
+    ' Changing the points of an earlier correction assessment checks and converts them by that
+    ' assessment; after the list is filled anew, points of a new one follow their own maximum.
+    <Fact>
+    Public Sub KorrekturnotenEinerFrueherenBeurteilungAendern()
+        Dim haupt As Lanroto.frmJahresplan = Noten()
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrNotenliste
+        Dim bauer As Integer = Zeile(grid, "Bauer")
+        Umgebung.Maus(grid, MouseButtons.Right, bauer, Spalte(grid, "KA2"))
+        Beurteilen(haupt.cmnuNotenMenuItemBeurteilung, "KA3", "100", "schriftlich", "Punkte", "40")
+        Dim ka3 As Integer = Spalte(grid, "KA3")
+        Assert.Empty(Eingeben(grid, bauer, ka3 + 1, "30"))
+        Umgebung.Maus(grid, MouseButtons.Left, 0, ka3 + 1)
+        Umgebung.Maus(grid, MouseButtons.Right, bauer, ka3)
+        Beurteilen(haupt.cmnuNotenMenuItemBeurteilung, "KA4", "100", "schriftlich", "Punkte", "20")
+        Dim ka4 As Integer = Spalte(grid, "KA4")
+        Assert.Empty(Eingeben(grid, bauer, ka4 + 1, "10"))
+        Assert.Equal(3.5, CDbl(grid(bauer, ka4)))
+        Umgebung.Maus(grid, MouseButtons.Left, 0, ka4 + 1)
+        ' KA3 changed: 36 of its 40 points.
+        Umgebung.Maus(grid, MouseButtons.Right, bauer, ka3)
+        haupt.cmnuNotenMenuItemKorrekturNotenAendern.PerformClick()
+        Assert.Empty(Eingeben(grid, bauer, ka4 + 1, "36"))
+        Assert.Equal(1.5, CDbl(grid(bauer, ka3)))
+        ' Another class and back: 5 of 10 points in a new assessment.
+        haupt.cbo2Klasse.SelectedItem = "6b"
+        Umgebung.Ereignis(haupt.cbo2Klasse, "OnSelectionChangeCommitted", EventArgs.Empty)
+        haupt.cbo2Klasse.SelectedItem = "5a"
+        Umgebung.Ereignis(haupt.cbo2Klasse, "OnSelectionChangeCommitted", EventArgs.Empty)
+        Umgebung.Maus(grid, MouseButtons.Right, bauer, ka4)
+        Beurteilen(haupt.cmnuNotenMenuItemBeurteilung, "KA5", "100", "schriftlich", "Punkte", "10")
+        Dim ka5 As Integer = Spalte(grid, "KA5")
+        Assert.Empty(Eingeben(grid, bauer, ka5 + 1, "5"))
+        Assert.Equal(3.5, CDbl(grid(bauer, ka5)))
+        Assert.Equal("5", CStr(Assert.Single(NotenDaten(1, 28))("Punkte")))
         haupt.Dispose()
     End Sub
 

@@ -55,8 +55,14 @@ Public Class SchuelerTests
         Dim haupt As Lanroto.frmJahresplan = Beispiel2003(Function(h) h.TabPageSchueler)
         Try
             Dim liste As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrSchuelerliste
+            For Each name As String In {"Bauer", "Fischer", "Hoffmann", "Klein", "Neumann"}
+                Klick(liste, Zeile(liste, name), 1)
+            Next
             Menue(haupt, Zeile(liste, "Schulz"), haupt.cmnuSchuelerItemSchuelerEinfügen)
             Dim neu As Integer = liste.Rows.Count - 1
+            ' Leaving the new row without a name asks to correct it, and OK goes back to the name.
+            Assert.Contains("Wollen Sie die Angabe korriegieren", Klick(liste, Zeile(liste, "Bauer"), 1).First())
+            Assert.Equal({neu, 1}, {liste.Row, liste.Col})
             Eingeben(liste, neu, 1, "Adam")
             Eingeben(liste, neu, 2, "Zoe")
             Eingeben(liste, neu, 6, "Ringstr. 5")

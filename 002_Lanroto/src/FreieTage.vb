@@ -508,12 +508,12 @@ Public Class FreieTage
         Dim h As Integer
         Dim k As Integer
         Dim m As Integer
-        k = CInt(Jahr / 100)
+        k = Jahr \ 100
 
-        h = 10 + k - CInt(k / 4) _
-              - CInt((k - 14 - CInt((k + 8) / 25)) / 3)
+        h = 10 + k - k \ 4 _
+              - (k - 14 - (k + 8) \ 25) \ 3
 
-        m = (4 + k - CInt(k / 4)) Mod 7
+        m = (4 + k - k \ 4) Mod 7
 
         d = (h + 19 * a) Mod 30
         ' d is kept at 28 at most, and at 27 when it is 28 and a ≥ 11, so d + e + 1 never exceeds
@@ -523,12 +523,8 @@ Public Class FreieTage
 
         e = (m + 2 * b + 4 * c + 6 * d) Mod 7
 
-        ' For the listed years e is raised by 7, which moves the computed Sunday one week later.
-        If Jahr = 1957 Or Jahr = 1970 Or Jahr = 1974 Or Jahr = 1977 Or Jahr = 1994 Or Jahr = 1997 Or Jahr = 2001 Or Jahr = 2021 Or Jahr = 2025 Or Jahr = 2045 Then
-            e = e + 7
-        End If
-        ' The result is 22 March plus d + e days. Example for 2004: a = 9, k = 20, h = 23, d = 14,
-        ' m = 5, e = 6, so 21 March + 21 days = 11 April.
+        ' The result is 22 March plus d + e days. Example for 2004: a = 9, k = 20, h = 24, d = 15,
+        ' m = 5, e = 5, so 21 March + 21 days = 11 April.
         Return CDate("21.März" & Jahr).AddDays(d + e + 1)
     End Function
 

@@ -212,15 +212,26 @@ Public Class Grundeinstellungen
         End If
 
         inRowLast = FlexGrid.Row
-        alstGrundeinstellungenChange.Add(cmdLoeschenFach.Name)
-        ' A row renamed before deletion still carries its old name in column 2. Only that old name
-        ' matches the dataset row, so it is logged instead of the visible text.
-        If CStr(FlexGrid.Item(inRowLast, 2)) <> Nothing Then
-
-            ' Jahr auf aktuell zus,men stellen
-            alstGrundeinstellungenChangeItem.Add(FlexGrid.Item(inRowLast, 2))
+        ' The rows of the grid's logged Neu entries are the last ones (Update reads them from the
+        ' bottom). Deleting one of them takes a Neu entry back instead of logging a delete.
+        Dim strNeuButton As String = Replace(cmdLoeschenFach.Name, "Loeschen", "Neu")
+        Dim intNeu As Integer = 0
+        For Each Key As String In alstGrundeinstellungenChange
+            If Key = strNeuButton Then intNeu += 1
+        Next
+        If inRowLast > FlexGrid.Rows.Count - 1 - intNeu Then
+            alstGrundeinstellungenChange(alstGrundeinstellungenChange.LastIndexOf(strNeuButton)) = "XXXXXXXXXXXXX"
         Else
-            alstGrundeinstellungenChangeItem.Add(FlexGrid.Item(inRowLast, 0))
+            alstGrundeinstellungenChange.Add(cmdLoeschenFach.Name)
+            ' A row renamed before deletion still carries its old name in column 2. Only that old
+            ' name matches the dataset row, so it is logged instead of the visible text.
+            If CStr(FlexGrid.Item(inRowLast, 2)) <> Nothing Then
+
+                ' Jahr auf aktuell zus,men stellen
+                alstGrundeinstellungenChangeItem.Add(FlexGrid.Item(inRowLast, 2))
+            Else
+                alstGrundeinstellungenChangeItem.Add(FlexGrid.Item(inRowLast, 0))
+            End If
         End If
 
         ' Darunter hochziehen eine position

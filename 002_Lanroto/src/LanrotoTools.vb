@@ -38,12 +38,12 @@ Public Class LanrotoTools
         End If
 
         ' Grid row i + 1 takes result row i, so row 0 is never written. A row whose field is null
-        ' leaves its grid row unchanged. The grid grows by one row whenever the next row does not
+        ' leaves its grid row unchanged. The grid grows to row i + 1 whenever that row does not
         ' exist yet.
         For i As Integer = 0 To DsR.Length - 1
             ' Prüfen, ob Zelldaten verarbeitet werden dürfen ...
             If RaldeRix.DataRowNotNull(DsR(i), strFeld) Then
-                If i + 1 > FlexGrid.Rows.Count - 1 Then FlexGrid.Rows.Count = FlexGrid.Rows.Count + 1
+                If i + 1 > FlexGrid.Rows.Count - 1 Then FlexGrid.Rows.Count = i + 2
                 FlexGrid.Item(i + 1, InCol) = CStr(DsR(i).Item(strFeld))
             End If
         Next

@@ -53,6 +53,8 @@ Public Class Noten
         Dim strNachname, strVorname, strIdentWert3, strIdentWert4, strIdentWert5 As String
 
         flgrNotenliste.Clear()
+        ' Clearing removes the colour that marks correction-change mode, so the mode ends here too.
+        intSpalteNoteAendern = 0
         Initialisierung(flgrNotenliste)
 
         flgrNotenliste.Styles.Clear()
@@ -282,19 +284,19 @@ Public Class Noten
                     End If
 
                     'Grund : Selektieren nach Datum, muendlich, schriftlich
-                    If CStr(flgrNotenliste(2, intIndexKorrekturhilfe)).ToLower = "muendlich".ToLower And datDatum >= datBeginSj And datDatum <= datHalbesjahr Then 'muendlich, Phi Erstes Halbjahr
+                    If LCase(CStr(flgrNotenliste(2, intIndexKorrekturhilfe))) = "muendlich".ToLower And datDatum >= datBeginSj And datDatum <= datHalbesjahr Then 'muendlich, Phi Erstes Halbjahr
                         dblJ1M += dblNote
                         flgrNotenliste(intSchuelerRow, intPhi1M) = CDbl(flgrNotenliste(intSchuelerRow, intPhi1M)) + TendenzNote(strNote) * dblNote
 
-                    ElseIf CStr(flgrNotenliste(2, intIndexKorrekturhilfe)).ToLower = "schriftlich".ToLower And datDatum >= datBeginSj And datDatum <= datHalbesjahr Then 'schriftlich, Phi Erstes Halbjahr
+                    ElseIf LCase(CStr(flgrNotenliste(2, intIndexKorrekturhilfe))) = "schriftlich".ToLower And datDatum >= datBeginSj And datDatum <= datHalbesjahr Then 'schriftlich, Phi Erstes Halbjahr
                         dblJ1S += dblNote
                         flgrNotenliste(intSchuelerRow, intPhi1S) = CDbl(flgrNotenliste(intSchuelerRow, intPhi1S)) + TendenzNote(strNote) * dblNote
 
-                    ElseIf CStr(flgrNotenliste(2, intIndexKorrekturhilfe)).ToLower = "muendlich".ToLower And datDatum > datHalbesjahr And datDatum <= datEndeSj Then 'muendlich, Phi Zweites Halbjahr
+                    ElseIf LCase(CStr(flgrNotenliste(2, intIndexKorrekturhilfe))) = "muendlich".ToLower And datDatum > datHalbesjahr And datDatum <= datEndeSj Then 'muendlich, Phi Zweites Halbjahr
                         dblJ2M += dblNote
                         flgrNotenliste(intSchuelerRow, intPhi2M) = CDbl(flgrNotenliste(intSchuelerRow, intPhi2M)) + TendenzNote(strNote) * dblNote
 
-                    ElseIf CStr(flgrNotenliste(2, intIndexKorrekturhilfe)).ToLower = "schriftlich".ToLower And datDatum > datHalbesjahr And datDatum <= datEndeSj Then 'schriftlich, Phi Zweites Halbjahr
+                    ElseIf LCase(CStr(flgrNotenliste(2, intIndexKorrekturhilfe))) = "schriftlich".ToLower And datDatum > datHalbesjahr And datDatum <= datEndeSj Then 'schriftlich, Phi Zweites Halbjahr
                         dblJ2S += dblNote
                         flgrNotenliste(intSchuelerRow, intPhi2S) = CDbl(flgrNotenliste(intSchuelerRow, intPhi2S)) + TendenzNote(strNote) * dblNote
                     End If
@@ -995,8 +997,8 @@ Public Class Noten
             End If
             ' Korrekturmethode reads header row 1 of the column after the last assessment. "Noten"
             ' means the typed value is itself a mark and is checked against the scale; anything
-            ' else is checked against 0..MaxPunkteFehler.
-            If Korrekturmethode(flgrNotenliste, cbo2KlasseText, cbo2FachText).ToLower = "Noten".ToLower Then
+            ' else, also an empty cell, is checked against 0..MaxPunkteFehler.
+            If LCase(Korrekturmethode(flgrNotenliste, cbo2KlasseText, cbo2FachText)) = "Noten".ToLower Then
                 ' CInt rounds the typed value before the range test. So 6.4 counts as 6 and passes
                 ' the 1–6 check, while 0.4 counts as 0 and is rejected.
                 If IsOesterreich(cbo2KlasseText) And (CInt(flgrNotenliste(flgrNotenliste.Row, flgrNotenliste.Col)) < 1 Or CInt(flgrNotenliste.Item(flgrNotenliste.Row, flgrNotenliste.Col)) > 5) Then
@@ -1408,6 +1410,8 @@ Public Class Noten
     ''' -----------------------------------------------------------------------------
     Public Shared Function IsPunkteBereich(ByVal flgrNotenliste As C1.Win.C1FlexGrid.C1FlexGrid, ByVal cbo2KlasseText As String, ByVal cbo2FachText As String) As Boolean
         Dim intNotenNr As Integer = flgrNotenliste(3, flgrNotenliste.Col - 1)
+        ' In change mode the range is the changed assessment's, as in KorrekturNoten.
+        If intSpalteNoteAendern <> 0 Then intNotenNr = flgrNotenliste(3, intSpalteNoteAendern)
         Dim strwhere As String = "Klasse = '" & cbo2KlasseText & "' AND Fach = '" & cbo2FachText _
         & "' AND Datum >= '" & Schuljahr.Begin(datAktuellertag) _
         & "' AND Datum <= '" & Schuljahr.Ende(datAktuellertag) _
@@ -1460,9 +1464,9 @@ Public Class Noten
             Exit Sub
         End If
 
-        ' Enters change mode, which Einzelnote uses to route edits. In this file only
-        ' Nachschreiber sets it back to 0.
-        intSpalteNoteAendern = intSpalte 'Leeren nur bei Nachschreiber !!!!!!
+        ' Enters change mode, which Einzelnote uses to route edits. Nachschreiber and GridFuellen
+        ' set it back to 0.
+        intSpalteNoteAendern = intSpalte 'Leeren bei Nachschreiber und GridFuellen !!!!!!
         ' This colour is the marker Einzelnote compares against to detect correction-change mode,
         ' so the same value has to be used there.
         flgrNotenliste.GetCellRange(0, intSpalte, flgrNotenliste.Rows.Count - 1, intSpalte).StyleNew.BackColor = SchemaDarstellung.Farbe(13755055)
@@ -1614,9 +1618,9 @@ Public Class Noten
     ''' </remarks>
     ''' ----------------------------------------------------------------------------
     Public Shared Function GetGewichtung(ByVal flgrNotenliste As C1.Win.C1FlexGrid.C1FlexGrid, ByVal intColNote As Integer) As Double
-        ' "40%" gives 40. A cell without "%" gives 0, so that column adds no weight. CDbl uses the
-        ' current culture, so a decimal weight must use its separator.
-        If CStr(flgrNotenliste.Item(1, intColNote)).IndexOf("%") < 0 Then
+        ' "40%" gives 40. A cell without "%", or an empty one, gives 0, so that column adds no
+        ' weight. CDbl uses the current culture, so a decimal weight must use its separator.
+        If InStr(CStr(flgrNotenliste.Item(1, intColNote)), "%") = 0 Then
             Exit Function
         End If
         Return CDbl(CStr(flgrNotenliste.Item(1, intColNote)).Remove(CStr(flgrNotenliste.Item(1, intColNote)).IndexOf("%"), 1))

@@ -194,9 +194,8 @@ Partial Public Class frmJahresplan
         End If
 	End Sub
     ''' <summary>
-    ''' i is Static, so it counts calls over the form's whole life and nothing shown resets it. It
-    ''' grows on every call, edit mode or not, so AfterLeaveCell and the blank-name check run only
-    ''' while i is at most 4. That means at most five times in total.
+    ''' i is Static and counts the calls since the list was last out of edit mode, so
+    ''' AfterLeaveCell and the blank-name check run for the first five calls of each edit.
     ''' </summary>
     Private Sub flgrSchuelerliste_RowColChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles flgrSchuelerliste.RowColChange
         '#######################################################################################################################
@@ -209,6 +208,7 @@ Partial Public Class frmJahresplan
         Static i As Integer = 0
         Dim strAntwort As System.Windows.Forms.DialogResult
 
+        If Not flgrSchuelerliste.AllowEditing Then i = 0
         If ((i > 4) Or (Not flgrSchuelerliste.AllowEditing) = True) Then
             i = i + 1
         Else
