@@ -56,6 +56,14 @@ Public Class NotenTests
                                 End Function)
     End Function
 
+    ' A correction assessment by points, written, weight 100, added from the context menu of the
+    ' cell (zeile, nach); returns its column (the points go in the column right of it).
+    Private Shared Function Punktebeurteilung(ByVal haupt As Lanroto.frmJahresplan, ByVal zeile As Integer, ByVal nach As Integer, ByVal kuerzel As String, ByVal maximum As String) As Integer
+        Umgebung.Maus(haupt.flgrNotenliste, MouseButtons.Right, zeile, nach)
+        Beurteilen(haupt.cmnuNotenMenuItemBeurteilung, kuerzel, "100", "schriftlich", "Punkte", maximum)
+        Return Spalte(haupt.flgrNotenliste, kuerzel)
+    End Function
+
     ' The rows of NotenDaten for a pupil of 5a in Deutsch (1 Bauer, 2 Fischer, 4 Klein, 6 Schulz).
     Private Shared Function NotenDaten(ByVal schueler As Integer, Optional ByVal notenNr As Integer = -2) As DataRow()
         Return Lanroto.modLehrerkalenderIni.dsLehrerkalender.Tables("NotenDaten").Select("schuelernummer = " & schueler & " AND Klasse = '5a' AND Fach = 'Deutsch'" & If(notenNr = -2, "", " AND NotenNr = " & notenNr))
@@ -186,9 +194,7 @@ Public Class NotenTests
         Dim haupt As Lanroto.frmJahresplan = Noten()
         Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrNotenliste
         Dim bauer As Integer = Zeile(grid, "Bauer")
-        Umgebung.Maus(grid, MouseButtons.Right, bauer, Spalte(grid, "KA2"))
-        Beurteilen(haupt.cmnuNotenMenuItemBeurteilung, "KA3", "100", "schriftlich", "Punkte", "40")
-        Dim ka3 As Integer = Spalte(grid, "KA3")
+        Dim ka3 As Integer = Punktebeurteilung(haupt, bauer, Spalte(grid, "KA2"), "KA3", "40")
         Assert.StartsWith("Punkte Max = 40", CStr(grid(0, ka3 + 1)))
         ' Linear key on the scale 1 to 6: 6 - 5 * 30 / 40.
         Assert.Empty(Eingeben(grid, bauer, ka3 + 1, "30"))
@@ -220,14 +226,10 @@ Public Class NotenTests
         Dim haupt As Lanroto.frmJahresplan = Noten()
         Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrNotenliste
         Dim bauer As Integer = Zeile(grid, "Bauer")
-        Umgebung.Maus(grid, MouseButtons.Right, bauer, Spalte(grid, "KA2"))
-        Beurteilen(haupt.cmnuNotenMenuItemBeurteilung, "KA3", "100", "schriftlich", "Punkte", "40")
-        Dim ka3 As Integer = Spalte(grid, "KA3")
+        Dim ka3 As Integer = Punktebeurteilung(haupt, bauer, Spalte(grid, "KA2"), "KA3", "40")
         Assert.Empty(Eingeben(grid, bauer, ka3 + 1, "30"))
         Umgebung.Maus(grid, MouseButtons.Left, 0, ka3 + 1)
-        Umgebung.Maus(grid, MouseButtons.Right, bauer, ka3)
-        Beurteilen(haupt.cmnuNotenMenuItemBeurteilung, "KA4", "100", "schriftlich", "Punkte", "20")
-        Dim ka4 As Integer = Spalte(grid, "KA4")
+        Dim ka4 As Integer = Punktebeurteilung(haupt, bauer, ka3, "KA4", "20")
         Assert.Empty(Eingeben(grid, bauer, ka4 + 1, "10"))
         Assert.Equal(3.5, CDbl(grid(bauer, ka4)))
         Umgebung.Maus(grid, MouseButtons.Left, 0, ka4 + 1)
@@ -241,9 +243,7 @@ Public Class NotenTests
         Umgebung.Ereignis(haupt.cbo2Klasse, "OnSelectionChangeCommitted", EventArgs.Empty)
         haupt.cbo2Klasse.SelectedItem = "5a"
         Umgebung.Ereignis(haupt.cbo2Klasse, "OnSelectionChangeCommitted", EventArgs.Empty)
-        Umgebung.Maus(grid, MouseButtons.Right, bauer, ka4)
-        Beurteilen(haupt.cmnuNotenMenuItemBeurteilung, "KA5", "100", "schriftlich", "Punkte", "10")
-        Dim ka5 As Integer = Spalte(grid, "KA5")
+        Dim ka5 As Integer = Punktebeurteilung(haupt, bauer, ka4, "KA5", "10")
         Assert.Empty(Eingeben(grid, bauer, ka5 + 1, "5"))
         Assert.Equal(3.5, CDbl(grid(bauer, ka5)))
         Assert.Equal("5", CStr(Assert.Single(NotenDaten(1, 28))("Punkte")))
@@ -257,9 +257,7 @@ Public Class NotenTests
         Lanroto.modLehrerkalenderIni.dsLehrerkalender.Tables("Klasse").Select("klasse = '5a' AND jahr = '2003'")(0)("roberstufe") = "0-15"
         Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = haupt.flgrNotenliste
         Dim bauer As Integer = Zeile(grid, "Bauer")
-        Umgebung.Maus(grid, MouseButtons.Right, bauer, Spalte(grid, "KA2"))
-        Beurteilen(haupt.cmnuNotenMenuItemBeurteilung, "KA3", "100", "schriftlich", "Punkte", "40")
-        Dim ka3 As Integer = Spalte(grid, "KA3")
+        Dim ka3 As Integer = Punktebeurteilung(haupt, bauer, Spalte(grid, "KA2"), "KA3", "40")
         Assert.Empty(Eingeben(grid, bauer, ka3 + 1, "30"))
         Assert.Equal(11.25, CDbl(grid(bauer, ka3)))
         haupt.Dispose()
